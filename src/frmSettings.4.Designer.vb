@@ -1,0 +1,51 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnDOWN As System.Windows.Forms.Button
+    Friend WithEvents btnUP As System.Windows.Forms.Button
+    Friend WithEvents btnSearchSet As System.Windows.Forms.Button
+    Friend WithEvents grdSearchSet As System.Windows.Forms.DataGridView
+    Friend WithEvents clmSetID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbKyoju As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbJigyo As System.Windows.Forms.RadioButton
+    Friend WithEvents tabFixedKey As System.Windows.Forms.TabPage
+    Friend WithEvents btnSearchClear As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents grdFixedKey As System.Windows.Forms.DataGridView
+    Friend WithEvents cmsSearchSet As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiClear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiDeleteIcon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDeleteIconAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAllSet As System.Windows.Forms.Button
+    Friend WithEvents chkSyubetu3 As System.Windows.Forms.CheckBox
+    Friend WithEvents rdbSyubetu3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbParking As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbRecSyubetu3 As System.Windows.Forms.RadioButton
+    Friend WithEvents tabKind As System.Windows.Forms.TabPage
+    Friend WithEvents grdType As System.Windows.Forms.DataGridView
+    Friend WithEvents grdKind As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbTypeSyubetu3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbTypeSyubetu1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbTypeSyubetu2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+End Class
