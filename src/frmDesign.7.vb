@@ -1,4 +1,4 @@
-Imports dream_tools.cEnc
+Imports DynamicHP.cEnc
 Imports cSearchForm
 
 Partial Public Class frmDesign

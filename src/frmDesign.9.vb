@@ -5,42 +5,30 @@ Partial Public Class frmDesign
     ' フォームで使う変数
     '---------------------------------------------------------------------------------------------
 
-    '表示項目数
-
-    '詳細項目選択リスト
-    Private DsDetailItemDALNOREL As DataSet
-    Private Const DetailItemDALNOREL As String = "DetailItemDALNOREL"
-
-    '詳細項目選択コンボ
-    Private arrDetItemDALNOREL() As ArrayList
-
-    Friend WithEvents dalnorelDetailName As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents dalnorelDetailItem As System.Windows.Forms.DataGridViewComboBoxColumn
-
 #Region "■詳細(賃貸用)の項目選択初期化"
     '***********************************************************************************************
     '* プロシージャ：詳細項目選択リスト(賃貸)初期化
     '* 機能　　　　：詳細項目選択リスト(賃貸)データセット生成
     '***********************************************************************************************
-    Private Sub InitItemTableDetDALNOREL()
+    Private Sub InitItemTableDetSMF()
         Dim dtb As DataTable
         Try
             ' Index 0 is apartment/mansion, 1 is business use and 2 is parking. The same indexes
-            ' are used by arrDetItemDALNOREL and by intItemTableKind in CreateDetailDALNOREL.
+            ' are used by arrDetItemSMF and by intItemTableKind in CreateDetailSMF.
             For yyy As Integer = 0 To 2
                 dtb = New DataTable
                 ' The table name is the constant plus the index. For example, index 1 gives
-                ' "DetailItemDALNOREL1".
-                dtb.TableName = DetailItemDALNOREL & yyy
+                ' "DetailItemSMF1".
+                dtb.TableName = DetailItemSMF & yyy
 
-                dtb.Columns.Add("dalnorelDetailName")                         ':項目名
-                dtb.Columns.Add("dalnorelDetailItem")                         ':項目選択
+                dtb.Columns.Add("smfDetailName")                         ':項目名
+                dtb.Columns.Add("smfDetailItem")                         ':項目選択
 
                 Select Case yyy
                     Case 0 '賃貸マンション/アパート
                         ' Column 1 is the label shown to the user and column 2 is the item name.
                         ' Every column 2 value, including the blank "", is an entry of
-                        ' arrDetItemDALNOREL at the same index. For example, "階/階迄" exists only in
+                        ' arrDetItemSMF at the same index. For example, "階/階迄" exists only in
                         ' list 1 and "間取" only in list 0. A new default row needs a matching entry
                         ' there.
                         dtb.Rows.Add("賃料", "賃料")
@@ -140,15 +128,15 @@ Partial Public Class frmDesign
                         dtb.Rows.Add("", "")
                         dtb.Rows.Add("", "")
                 End Select
-                ' DsDetailItemDALNOREL must already hold a DataSet, because this procedure only
+                ' DsDetailItemSMF must already hold a DataSet, because this procedure only
                 ' adds tables to it. Calling it a second time on the same DataSet fails with a
                 ' duplicate table name, since DataSet table names must be unique.
-                DsDetailItemDALNOREL.Tables.Add(dtb)
+                DsDetailItemSMF.Tables.Add(dtb)
             Next
         Catch ex As Exception
             ' The error is logged with the procedure name and then thrown again, so the caller
             ' still sees the failure.
-            cLog.WriteLog("【エラー】【InitItemTableDetDALNOREL】" & ex.Message)
+            cLog.WriteLog("【エラー】【InitItemTableDetSMF】" & ex.Message)
             Throw ex
         End Try
 
@@ -160,7 +148,7 @@ Partial Public Class frmDesign
     '* プロシージャ：詳細項目選択リスト(賃貸)の項目配列作成
     '* 機能　　　　：詳細項目選択リスト(賃貸)の項目配列作成
     '***********************************************************************************************
-    Private Sub CreateItemArrayDetDALNOREL()
+    Private Sub CreateItemArrayDetSMF()
         ' Exactly one of the three flags is True in each pass. They are reset at the top of the
         ' loop so a value from the previous type is not carried over.
         Dim bIsL As Boolean = False
@@ -182,209 +170,209 @@ Partial Public Class frmDesign
                         bIsP = True
                 End Select
 
-                ' arrDetItemDALNOREL must already be dimensioned with an upper bound of at least 2
+                ' arrDetItemSMF must already be dimensioned with an upper bound of at least 2
                 ' before this runs. Each pass replaces the list at that index with a new one.
-                arrDetItemDALNOREL(i) = New ArrayList
+                arrDetItemSMF(i) = New ArrayList
                 ' The leading "" entry is the value used by the blank rows of the default tables,
                 ' so it must stay in every list.
-                arrDetItemDALNOREL(i).Add("")
-                arrDetItemDALNOREL(i).Add("物件画像")
-                arrDetItemDALNOREL(i).Add("賃料") 'マンションは賃料　事務所/店舗は賃料(坪単価)　駐車場 は賃料　賃貸住宅は賃料　売り住宅は価格
+                arrDetItemSMF(i).Add("")
+                arrDetItemSMF(i).Add("物件画像")
+                arrDetItemSMF(i).Add("賃料") 'マンションは賃料　事務所/店舗は賃料(坪単価)　駐車場 は賃料　賃貸住宅は賃料　売り住宅は価格
 
                 If bIsL = True Then
-                    arrDetItemDALNOREL(i).Add("賃料(居住用)")
+                    arrDetItemSMF(i).Add("賃料(居住用)")
                 End If
 
                 If bIsB = True Then
-                    arrDetItemDALNOREL(i).Add("賃料(事業用)")
+                    arrDetItemSMF(i).Add("賃料(事業用)")
                 End If
 
                 If bIsP = True Then
-                    arrDetItemDALNOREL(i).Add("賃料(駐車場)")
+                    arrDetItemSMF(i).Add("賃料(駐車場)")
                 End If
 
-                arrDetItemDALNOREL(i).Add("物件番号")
-                arrDetItemDALNOREL(i).Add("物件コード")
-                arrDetItemDALNOREL(i).Add("タイプ")
-                arrDetItemDALNOREL(i).Add("交通")
-                arrDetItemDALNOREL(i).Add("経路")
-                arrDetItemDALNOREL(i).Add("経路2")
-                arrDetItemDALNOREL(i).Add("経路3")
+                arrDetItemSMF(i).Add("物件番号")
+                arrDetItemSMF(i).Add("物件コード")
+                arrDetItemSMF(i).Add("タイプ")
+                arrDetItemSMF(i).Add("交通")
+                arrDetItemSMF(i).Add("経路")
+                arrDetItemSMF(i).Add("経路2")
+                arrDetItemSMF(i).Add("経路3")
 
-                arrDetItemDALNOREL(i).Add("最寄施設")
+                arrDetItemSMF(i).Add("最寄施設")
                 ' School district items are left out only for business use. Parking keeps them.
                 If bIsB = False Then
-                    arrDetItemDALNOREL(i).Add("学区")
+                    arrDetItemSMF(i).Add("学区")
                 End If
-                arrDetItemDALNOREL(i).Add("沿線")      '路線
-                arrDetItemDALNOREL(i).Add("駅名")
-                arrDetItemDALNOREL(i).Add("バス")
-                arrDetItemDALNOREL(i).Add("徒歩")
-                arrDetItemDALNOREL(i).Add("距離")
-                arrDetItemDALNOREL(i).Add("沿線2")
-                arrDetItemDALNOREL(i).Add("駅名2")
-                arrDetItemDALNOREL(i).Add("バス2")
-                arrDetItemDALNOREL(i).Add("徒歩2")
-                arrDetItemDALNOREL(i).Add("距離2")
-                arrDetItemDALNOREL(i).Add("沿線3")
-                arrDetItemDALNOREL(i).Add("駅名3")
-                arrDetItemDALNOREL(i).Add("バス3")
-                arrDetItemDALNOREL(i).Add("徒歩3")
-                arrDetItemDALNOREL(i).Add("距離3")
+                arrDetItemSMF(i).Add("沿線")      '路線
+                arrDetItemSMF(i).Add("駅名")
+                arrDetItemSMF(i).Add("バス")
+                arrDetItemSMF(i).Add("徒歩")
+                arrDetItemSMF(i).Add("距離")
+                arrDetItemSMF(i).Add("沿線2")
+                arrDetItemSMF(i).Add("駅名2")
+                arrDetItemSMF(i).Add("バス2")
+                arrDetItemSMF(i).Add("徒歩2")
+                arrDetItemSMF(i).Add("距離2")
+                arrDetItemSMF(i).Add("沿線3")
+                arrDetItemSMF(i).Add("駅名3")
+                arrDetItemSMF(i).Add("バス3")
+                arrDetItemSMF(i).Add("徒歩3")
+                arrDetItemSMF(i).Add("距離3")
 
-                arrDetItemDALNOREL(i).Add("共益費_管理費")
-                arrDetItemDALNOREL(i).Add("礼金")
-                arrDetItemDALNOREL(i).Add("敷金/保証金")
-                arrDetItemDALNOREL(i).Add("敷金")
-                arrDetItemDALNOREL(i).Add("保証金")
-                arrDetItemDALNOREL(i).Add("敷引_償却")
-                arrDetItemDALNOREL(i).Add("入居費用")
+                arrDetItemSMF(i).Add("共益費_管理費")
+                arrDetItemSMF(i).Add("礼金")
+                arrDetItemSMF(i).Add("敷金/保証金")
+                arrDetItemSMF(i).Add("敷金")
+                arrDetItemSMF(i).Add("保証金")
+                arrDetItemSMF(i).Add("敷引_償却")
+                arrDetItemSMF(i).Add("入居費用")
 
                 '※PCサイト用
                 If bIsP = False Then
-                    arrDetItemDALNOREL(i).Add("坪/坪賃料")
-                    arrDetItemDALNOREL(i).Add("坪賃料")
+                    arrDetItemSMF(i).Add("坪/坪賃料")
+                    arrDetItemSMF(i).Add("坪賃料")
                 End If
                 If bIsB = True Then
-                    arrDetItemDALNOREL(i).Add("坪管理費")
+                    arrDetItemSMF(i).Add("坪管理費")
                 End If
                 If bIsP = False Then
-                    arrDetItemDALNOREL(i).Add("めやす賃料") '現在賃料が(賃料:共益費+駐車場)になっているため他システムとめやす賃料を比較する場合、手動で設定する
-                    arrDetItemDALNOREL(i).Add("フリーレント")
+                    arrDetItemSMF(i).Add("めやす賃料") '現在賃料が(賃料:共益費+駐車場)になっているため他システムとめやす賃料を比較する場合、手動で設定する
+                    arrDetItemSMF(i).Add("フリーレント")
                 End If
 
-                arrDetItemDALNOREL(i).Add("物件名")
-                arrDetItemDALNOREL(i).Add("物件名フリガナ")
+                arrDetItemSMF(i).Add("物件名")
+                arrDetItemSMF(i).Add("物件名フリガナ")
                 ' "号室" and "区画番号" never appear in the same list. Parking gets only "区画番号".
                 If bIsP = False Then
-                    arrDetItemDALNOREL(i).Add("号室")
+                    arrDetItemSMF(i).Add("号室")
                 End If
                 If bIsP = True Then
-                    arrDetItemDALNOREL(i).Add("区画番号")
+                    arrDetItemSMF(i).Add("区画番号")
                 End If
 
                 If bIsL = True Then
-                    arrDetItemDALNOREL(i).Add("部屋数")
+                    arrDetItemSMF(i).Add("部屋数")
 
-                    arrDetItemDALNOREL(i).Add("間取")
-                    arrDetItemDALNOREL(i).Add("間取詳細")
-                    arrDetItemDALNOREL(i).Add("方向")
+                    arrDetItemSMF(i).Add("間取")
+                    arrDetItemSMF(i).Add("間取詳細")
+                    arrDetItemSMF(i).Add("方向")
                 End If
 
-                arrDetItemDALNOREL(i).Add("住所1")
-                arrDetItemDALNOREL(i).Add("住所2")
+                arrDetItemSMF(i).Add("住所1")
+                arrDetItemSMF(i).Add("住所2")
 
                 '※PCサイト用
                 If bIsP = False Then
-                    arrDetItemDALNOREL(i).Add("西暦築年月")
-                    arrDetItemDALNOREL(i).Add("築年数")
+                    arrDetItemSMF(i).Add("西暦築年月")
+                    arrDetItemSMF(i).Add("築年数")
                 End If
 
-                arrDetItemDALNOREL(i).Add("引渡時期")
-                arrDetItemDALNOREL(i).Add("引渡年月")
-                arrDetItemDALNOREL(i).Add("現況")
+                arrDetItemSMF(i).Add("引渡時期")
+                arrDetItemSMF(i).Add("引渡年月")
+                arrDetItemSMF(i).Add("現況")
 
                 ' Residential uses "階/階建" and business uses "階/階迄". Parking gets neither, which
                 ' matches the floor rows in the default tables.
                 If bIsL = True Then
-                    arrDetItemDALNOREL(i).Add("階/階建")
+                    arrDetItemSMF(i).Add("階/階建")
                 End If
                 If bIsB = True Then
-                    arrDetItemDALNOREL(i).Add("階/階迄")
+                    arrDetItemSMF(i).Add("階/階迄")
                 End If
 
                 '※PCサイト用
                 If bIsP = False Then
-                    arrDetItemDALNOREL(i).Add("階建")
-                    arrDetItemDALNOREL(i).Add("駐車場")
-                    arrDetItemDALNOREL(i).Add("駐車場月額")
+                    arrDetItemSMF(i).Add("階建")
+                    arrDetItemSMF(i).Add("駐車場")
+                    arrDetItemSMF(i).Add("駐車場月額")
                 End If
 
-                arrDetItemDALNOREL(i).Add("面積㎡")
-                arrDetItemDALNOREL(i).Add("面積(坪)")
-                arrDetItemDALNOREL(i).Add("建物構造")
+                arrDetItemSMF(i).Add("面積㎡")
+                arrDetItemSMF(i).Add("面積(坪)")
+                arrDetItemSMF(i).Add("建物構造")
 
                 If bIsP = True Then
-                    arrDetItemDALNOREL(i).Add("車両制限")
-                    arrDetItemDALNOREL(i).Add("車長")
-                    arrDetItemDALNOREL(i).Add("車幅")
-                    arrDetItemDALNOREL(i).Add("車高")
-                    arrDetItemDALNOREL(i).Add("重量")
+                    arrDetItemSMF(i).Add("車両制限")
+                    arrDetItemSMF(i).Add("車長")
+                    arrDetItemSMF(i).Add("車幅")
+                    arrDetItemSMF(i).Add("車高")
+                    arrDetItemSMF(i).Add("重量")
                 End If
 
-                arrDetItemDALNOREL(i).Add("契約期間")
-                arrDetItemDALNOREL(i).Add("更新")
-                arrDetItemDALNOREL(i).Add("更新料")
+                arrDetItemSMF(i).Add("契約期間")
+                arrDetItemSMF(i).Add("更新")
+                arrDetItemSMF(i).Add("更新料")
                 If bIsL = True Then
-                    arrDetItemDALNOREL(i).Add("棟総戸数")
+                    arrDetItemSMF(i).Add("棟総戸数")
                 End If
 
                 If bIsP = True Then
-                    arrDetItemDALNOREL(i).Add("総区画数")
+                    arrDetItemSMF(i).Add("総区画数")
                 End If
 
-                arrDetItemDALNOREL(i).Add("評価点")
-                arrDetItemDALNOREL(i).Add("登録日")
-                arrDetItemDALNOREL(i).Add("確認日")
-                arrDetItemDALNOREL(i).Add("確認予定日")
+                arrDetItemSMF(i).Add("評価点")
+                arrDetItemSMF(i).Add("登録日")
+                arrDetItemSMF(i).Add("確認日")
+                arrDetItemSMF(i).Add("確認予定日")
 
-                arrDetItemDALNOREL(i).Add("特色")
+                arrDetItemSMF(i).Add("特色")
 
                 '※PCサイト用
                 If bIsB = False Then
-                    arrDetItemDALNOREL(i).Add("小学校区")
-                    arrDetItemDALNOREL(i).Add("小学校距離")
-                    arrDetItemDALNOREL(i).Add("小学校区(距離)")
-                    arrDetItemDALNOREL(i).Add("中学校区")
-                    arrDetItemDALNOREL(i).Add("中学校距離")
-                    arrDetItemDALNOREL(i).Add("中学校区(距離)")
+                    arrDetItemSMF(i).Add("小学校区")
+                    arrDetItemSMF(i).Add("小学校距離")
+                    arrDetItemSMF(i).Add("小学校区(距離)")
+                    arrDetItemSMF(i).Add("中学校区")
+                    arrDetItemSMF(i).Add("中学校距離")
+                    arrDetItemSMF(i).Add("中学校区(距離)")
                 End If
 
-                arrDetItemDALNOREL(i).Add("取引態様")
-                arrDetItemDALNOREL(i).Add("仲介手数料")
-                arrDetItemDALNOREL(i).Add("仲介手数料単位")
+                arrDetItemSMF(i).Add("取引態様")
+                arrDetItemSMF(i).Add("仲介手数料")
+                arrDetItemSMF(i).Add("仲介手数料単位")
 
-                arrDetItemDALNOREL(i).Add("メモ")
-                arrDetItemDALNOREL(i).Add("バス停種別")
-                arrDetItemDALNOREL(i).Add("バス停名")
-                arrDetItemDALNOREL(i).Add("バス停手段")
-                arrDetItemDALNOREL(i).Add("バス停時間")
+                arrDetItemSMF(i).Add("メモ")
+                arrDetItemSMF(i).Add("バス停種別")
+                arrDetItemSMF(i).Add("バス停名")
+                arrDetItemSMF(i).Add("バス停手段")
+                arrDetItemSMF(i).Add("バス停時間")
 
-                arrDetItemDALNOREL(i).Add("最寄施設距離")
+                arrDetItemSMF(i).Add("最寄施設距離")
 
-                arrDetItemDALNOREL(i).Add("Webコメント")
-                arrDetItemDALNOREL(i).Add("携帯Webコメント")
+                arrDetItemSMF(i).Add("Webコメント")
+                arrDetItemSMF(i).Add("携帯Webコメント")
 
                 ' The FreeName values are read when this runs, so they must be set first.
                 ' Assigning them later does not change lists already built. An empty FreeName adds
                 ' a second "" entry to the list.
-                arrDetItemDALNOREL(i).Add(FreeName1)
-                arrDetItemDALNOREL(i).Add(FreeName2)
-                arrDetItemDALNOREL(i).Add(FreeName3)
+                arrDetItemSMF(i).Add(FreeName1)
+                arrDetItemSMF(i).Add(FreeName2)
+                arrDetItemSMF(i).Add(FreeName3)
 
-                arrDetItemDALNOREL(i).Add("フリーテキスト")
+                arrDetItemSMF(i).Add("フリーテキスト")
 
-                arrDetItemDALNOREL(i).Add("区分")
-                arrDetItemDALNOREL(i).Add("保証会社詳細")
+                arrDetItemSMF(i).Add("区分")
+                arrDetItemSMF(i).Add("保証会社詳細")
 
-                arrDetItemDALNOREL(i).Add("保険")
-                arrDetItemDALNOREL(i).Add("火災保険")
-                arrDetItemDALNOREL(i).Add("火災保険料")
-                arrDetItemDALNOREL(i).Add("保険期間")
+                arrDetItemSMF(i).Add("保険")
+                arrDetItemSMF(i).Add("火災保険")
+                arrDetItemSMF(i).Add("火災保険料")
+                arrDetItemSMF(i).Add("保険期間")
 
-                arrDetItemDALNOREL(i).Add("諸費用(全て)")
-                arrDetItemDALNOREL(i).Add("諸費用名1")
-                arrDetItemDALNOREL(i).Add("諸費用額1")
-                arrDetItemDALNOREL(i).Add("諸費用名2")
-                arrDetItemDALNOREL(i).Add("諸費用額2")
-                arrDetItemDALNOREL(i).Add("諸費用名3")
-                arrDetItemDALNOREL(i).Add("諸費用額3")
-                arrDetItemDALNOREL(i).Add("諸費用名4")
-                arrDetItemDALNOREL(i).Add("諸費用額4")
+                arrDetItemSMF(i).Add("諸費用(全て)")
+                arrDetItemSMF(i).Add("諸費用名1")
+                arrDetItemSMF(i).Add("諸費用額1")
+                arrDetItemSMF(i).Add("諸費用名2")
+                arrDetItemSMF(i).Add("諸費用額2")
+                arrDetItemSMF(i).Add("諸費用名3")
+                arrDetItemSMF(i).Add("諸費用額3")
+                arrDetItemSMF(i).Add("諸費用名4")
+                arrDetItemSMF(i).Add("諸費用額4")
             Next
 
         Catch ex As Exception
-            cLog.WriteLog("【エラー】【CreateItemArrayDetDALNOREL】" & ex.Message)
+            cLog.WriteLog("【エラー】【CreateItemArrayDetSMF】" & ex.Message)
             Throw ex
         End Try
 
@@ -398,7 +386,7 @@ Partial Public Class frmDesign
     '*===============================================================================================
     '* (戻り値)    　詳細HTML
     '***********************************************************************************************
-    Private Function CreateDetailDALNOREL() As String
+    Private Function CreateDetailSMF() As String
         Dim strFiletxt As String = ""
         Dim strOutTxt As String = ""        ' 作成後の文字列
 
@@ -422,9 +410,9 @@ Partial Public Class frmDesign
 
             ' The fixed markers below are replaced after this call, so they are also handled when
             ' they appear in its result. Replace matches the exact text, spaces included.
-            strFiletxt = ReplaceDetailDALNOREL(strFiletxt, intItemTableKind, False)
+            strFiletxt = ReplaceDetailSMF(strFiletxt, intItemTableKind, False)
 
-            ' The rent marker is removed here, after ReplaceDetailDALNOREL has already run.
+            ' The rent marker is removed here, after ReplaceDetailSMF has already run.
             strFiletxt = Replace(strFiletxt, "[[ %賃料% ]]", "") '削除
 
             ' The image marker is always replaced with the same 80x60 "now_printing" image block,
@@ -444,7 +432,7 @@ Partial Public Class frmDesign
             Return strOutTxt
 
         Catch ex As Exception
-            cLog.WriteLog("【エラー】【CreateDetailDALNOREL】" & ex.Message)
+            cLog.WriteLog("【エラー】【CreateDetailSMF】" & ex.Message)
             Throw ex
         End Try
 

@@ -56,6 +56,14 @@ Partial Public Class frmSettings
     InitSet()
   End Sub
 
+  ' Mono は結び付けた後に列の DataPropertyName を変えても列を結び直さない（.NET は結び直す）ため、結び直させる。
+  Private Sub grd_ColumnDataPropertyNameChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) _
+      Handles grdBukken.ColumnDataPropertyNameChanged, grdCategory.ColumnDataPropertyNameChanged, grdCondValue.ColumnDataPropertyNameChanged, grdFixedKey.ColumnDataPropertyNameChanged, grdKind.ColumnDataPropertyNameChanged, _
+      grdLine.ColumnDataPropertyNameChanged, grdRecommend.ColumnDataPropertyNameChanged, grdSearchSet.ColumnDataPropertyNameChanged, grdStation.ColumnDataPropertyNameChanged, grdTokusyoku.ColumnDataPropertyNameChanged, _
+      grdTrait.ColumnDataPropertyNameChanged, grdType.ColumnDataPropertyNameChanged, grdTypeCategory.ColumnDataPropertyNameChanged
+    DirectCast(sender, DataGridView).BindingContext = New BindingContext
+  End Sub
+
   ''' <summary>コンポーネントの初期処理</summary>
   Public Sub InitSet()
 
@@ -443,6 +451,8 @@ Partial Public Class frmSettings
         grdLine.Columns("clmLine").DataPropertyName = "表示名"
 
         grdLine.Columns("clmEnsen_no").Visible = False
+        ' Mono は現在セルの列を隠すと現在セルを外す（.NET は隣の列へ移す）ため、先頭行の表示列に戻す。
+        If grdLine.CurrentCell Is Nothing AndAlso grdLine.RowCount > 0 Then grdLine.CurrentCell = grdLine("clmLine", 0)
 
         grdStation_show()
 
@@ -468,7 +478,8 @@ Partial Public Class frmSettings
 
     Try
 
-      If Not Loading Then
+      ' Mono は画面を閉じて表を破棄するときにも選択を外して SelectionChanged を起こす（その時は駅を読み直さない）。
+      If Not Loading AndAlso Not Me.Disposing Then
 
         grdStation_show()
 

@@ -252,7 +252,7 @@ Partial Public Class frmSettings
     End Sub
 
     Private Sub GridSort()
-        grdSearchSet.Sort(grdSearchSet.Columns("clmSortNo"), ComponentModel.ListSortDirection.Ascending)
+        grdSearchSet.Sort(grdSearchSet.Columns("clmSortNo"), System.ComponentModel.ListSortDirection.Ascending)
     End Sub
 
     Private Sub btnUP_Click(sender As Object, e As EventArgs) Handles btnUP.Click

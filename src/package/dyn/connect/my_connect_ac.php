@@ -1,0 +1,5 @@
+<?php
+$server = "[[ %server% ]]";
+$user = "[[ %user% ]]";
+$password = "[[ %password% ]]";
+$db_name_ac = "[[ %db_name_ac% ]]";

@@ -1,0 +1,52 @@
+-- スタブ: ホストプログラム（物件管理）の Jet データベース db\C7ProDB.mdb の代わり。
+-- プログラムが読み書きする表と列だけを持つ SQLite のスキーマと、少しの見本データ。
+-- sqlite3 db/C7ProDB.mdb < C7ProDB.sql で作る。
+
+CREATE TABLE T_取扱物件 (物件分類 INT, 物件番号 INT PRIMARY KEY, 物件コード TEXT, 種別 INT, 種目コード INT, タイプ TEXT, 沿線番号 INT, 沿線 TEXT, 駅番号 INT, 駅名 TEXT, バス INT, 徒歩 INT, 距離 INT, 賃料 DOUBLE, 坪賃料 DOUBLE, 坪管理費 DOUBLE, 共益費_管理費 DOUBLE, 礼金 DOUBLE, 礼金単位 TEXT, 敷金 DOUBLE, 敷金単位 TEXT, 保証金 DOUBLE, 保証金単位 TEXT, 敷引_償却 DOUBLE, 敷引_償却単位 TEXT, 入居費用 DOUBLE, 物件名 TEXT, 物件名フリガナ TEXT, 号室 TEXT, 間取番号 INT, 部屋数 INT, 間取 TEXT, 間取詳細 TEXT, 郵便番号 TEXT, 住所1 TEXT, 住所2 TEXT, 和暦築年月 TEXT, 西暦築年月 TEXT, 引渡時期 TEXT, 引渡年月 TEXT, 現況 TEXT, 階 INT, 階迄 INT, 階建 INT, 駐車場在否 TEXT, 駐車場料金 DOUBLE, 向き TEXT, 火災保険 TEXT, 火災保険料 DOUBLE, 保険期間 TEXT, 面積㎡ DOUBLE, 建物構造 TEXT, 客付 DOUBLE, 客付単位 TEXT, 広告料 DOUBLE, 広告単位 TEXT, 総戸数 INT, 登録日 DATETIME, 確認日 DATETIME, 特色 TEXT, 特色コード TEXT, 特選コード TEXT, 仲介手数料 DOUBLE, 仲介手数料単位 TEXT, 小学校区 TEXT, 中学校区 TEXT, 取引態様 TEXT, 契約期間 TEXT, 更新 TEXT, 更新料 TEXT, メモ TEXT, バス停種別 TEXT, バス停名 TEXT, バス停手段 TEXT, バス停時間 INT, 沿線番号2 INT, 沿線2 TEXT, 駅番号2 INT, 駅名2 TEXT, バス2 INT, 徒歩2 INT, 距離2 INT, 沿線番号3 INT, 沿線3 TEXT, 駅番号3 INT, 駅名3 TEXT, バス3 INT, 徒歩3 INT, 距離3 INT, Webコメント TEXT, 公開オプション INT, 区分 TEXT, 携帯Webコメント TEXT, 自社 BIT, 元付業者No INT, 客付業者No INT, オーナーNo INT, 編集日 DATETIME, 評価点 TEXT, 契約タイプ TEXT, 更新料金 DOUBLE, 更新料金単位 TEXT, 更新期間 TEXT, 契約更新期間 TEXT, 契約更新期間ヶ月 INT, フリーレント DOUBLE, フリーレント単位 TEXT, めやす賃料 DOUBLE, 成約日 DATETIME, 調整費用 DOUBLE, 調整費用単位 TEXT, めやす表示 BIT, 保証会社利用 TEXT, 保証会社名 TEXT, 保証会社利用料 TEXT, 確認予定日 DATETIME, 最寄施設距離 TEXT, 小学校距離 INT, 中学校距離 INT, 車長 DOUBLE, 車幅 DOUBLE, 車高 DOUBLE, 重量 DOUBLE, 間取予備 TEXT, YoutubeID TEXT, フリー1 TEXT, フリー2 TEXT, フリー3 TEXT, フリーテキスト TEXT, HP公開 BIT);
+CREATE TABLE T_不要物件 (物件分類 INT, 物件番号 INT PRIMARY KEY, 物件コード TEXT, 種別 INT, 種目コード INT, タイプ TEXT, 沿線番号 INT, 沿線 TEXT, 駅番号 INT, 駅名 TEXT, バス INT, 徒歩 INT, 距離 INT, 賃料 DOUBLE, 坪賃料 DOUBLE, 坪管理費 DOUBLE, 共益費_管理費 DOUBLE, 礼金 DOUBLE, 礼金単位 TEXT, 敷金 DOUBLE, 敷金単位 TEXT, 保証金 DOUBLE, 保証金単位 TEXT, 敷引_償却 DOUBLE, 敷引_償却単位 TEXT, 入居費用 DOUBLE, 物件名 TEXT, 物件名フリガナ TEXT, 号室 TEXT, 間取番号 INT, 部屋数 INT, 間取 TEXT, 間取詳細 TEXT, 郵便番号 TEXT, 住所1 TEXT, 住所2 TEXT, 和暦築年月 TEXT, 西暦築年月 TEXT, 引渡時期 TEXT, 引渡年月 TEXT, 現況 TEXT, 階 INT, 階迄 INT, 階建 INT, 駐車場在否 TEXT, 駐車場料金 DOUBLE, 向き TEXT, 火災保険 TEXT, 火災保険料 DOUBLE, 保険期間 TEXT, 面積㎡ DOUBLE, 建物構造 TEXT, 客付 DOUBLE, 客付単位 TEXT, 広告料 DOUBLE, 広告単位 TEXT, 総戸数 INT, 登録日 DATETIME, 確認日 DATETIME, 特色 TEXT, 特色コード TEXT, 特選コード TEXT, 仲介手数料 DOUBLE, 仲介手数料単位 TEXT, 小学校区 TEXT, 中学校区 TEXT, 取引態様 TEXT, 契約期間 TEXT, 更新 TEXT, 更新料 TEXT, メモ TEXT, バス停種別 TEXT, バス停名 TEXT, バス停手段 TEXT, バス停時間 INT, 沿線番号2 INT, 沿線2 TEXT, 駅番号2 INT, 駅名2 TEXT, バス2 INT, 徒歩2 INT, 距離2 INT, 沿線番号3 INT, 沿線3 TEXT, 駅番号3 INT, 駅名3 TEXT, バス3 INT, 徒歩3 INT, 距離3 INT, Webコメント TEXT, 公開オプション INT, 区分 TEXT, 携帯Webコメント TEXT, 自社 BIT, 元付業者No INT, 客付業者No INT, オーナーNo INT, 編集日 DATETIME, 評価点 TEXT, 契約タイプ TEXT, 更新料金 DOUBLE, 更新料金単位 TEXT, 更新期間 TEXT, 契約更新期間 TEXT, 契約更新期間ヶ月 INT, フリーレント DOUBLE, フリーレント単位 TEXT, めやす賃料 DOUBLE, 成約日 DATETIME, 調整費用 DOUBLE, 調整費用単位 TEXT, めやす表示 BIT, 保証会社利用 TEXT, 保証会社名 TEXT, 保証会社利用料 TEXT, 確認予定日 DATETIME, 最寄施設距離 TEXT, 小学校距離 INT, 中学校距離 INT, 車長 DOUBLE, 車幅 DOUBLE, 車高 DOUBLE, 重量 DOUBLE, 間取予備 TEXT, YoutubeID TEXT, フリー1 TEXT, フリー2 TEXT, フリー3 TEXT, フリーテキスト TEXT, HP公開 BIT);
+CREATE TABLE T_取扱物件諸費用 (物件番号 INT, 表示順 INT, 諸費用名 TEXT, 諸費用額 DOUBLE);
+CREATE TABLE T_不要物件諸費用 (物件番号 INT, 表示順 INT, 諸費用名 TEXT, 諸費用額 DOUBLE);
+CREATE TABLE 緯度経度マスタ (ID INT, 物件ID INT, 緯度 DOUBLE, 経度 DOUBLE, GoogleMap公開 BIT, 会員公開 BIT, 名称 TEXT, コメント TEXT, 分類ID INT);
+CREATE TABLE 画像マスタ (ID INT, 物件番号 INT, 種類 INT, 表示順 INT, 公開 BIT, 画像公開 INT, コメント TEXT, 簡易コメント TEXT);
+CREATE TABLE 物件削除履歴 (物件番号 INT, 削除日 DATETIME);
+CREATE TABLE 沿線マスタ (沿線番号 INT, 表示名 TEXT, 表示順位 INT, 沿線名 TEXT);
+CREATE TABLE 駅名マスタ (沿線番号 INT, 駅番号 INT, 駅名 TEXT, 表示名 TEXT, 表示順位 INT, HP表示 BIT, HP表示J BIT, HP表示P BIT, 動的表示 BIT, 動的表示J BIT, 動的表示P BIT);
+CREATE TABLE B_間取マスタ (間取番号 INT, 間取 TEXT, 表示順 INT);
+CREATE TABLE 特色マスタ (ID INT, 種別番号 INT, 特色No INT, 特色名称 TEXT, 表示 BIT, 表示順番 INT);
+CREATE TABLE 特選マスタ (ID INT, 切替フラグ INT, 表示順番 INT, 特選名称 TEXT);
+CREATE TABLE ランクマスタ (切替フラグ INT, 番号 INT, ランク名称 TEXT, 表示順位 INT);
+CREATE TABLE 業者マスタ (業者No INT, 業者名 TEXT, 業者名フリガナ TEXT, 業者Tel TEXT, 業者Fax TEXT, 業者Email TEXT, URL TEXT, 業者種別 INT, 業者郵便番号 TEXT, 住所 TEXT);
+CREATE TABLE Category (Category_no INT, Syubetu INT, Category_name VARCHAR(20), Sort_no INT);
+CREATE TABLE Trait (Category_no INT, Syubetu INT, Trait_no INT, Trait_name VARCHAR(20), Origin_no INT, Sort_no INT);
+CREATE TABLE CategoryType (Category_no INT, Syubetu INT, Category_name VARCHAR(20), Sort_no INT);
+CREATE TABLE Kind (Category_no INT, Syubetu INT, Kind_name VARCHAR(20), Switch_flg INT, Origin_no INT, Sort_no INT);
+CREATE TABLE Recommend (Bukken_no INT, Syubetu INT, Bukken_name VARCHAR(50), Address VARCHAR(50), Sort_no INT);
+CREATE TABLE SearchSet (SetID INT, Syubetu INT, SetName VARCHAR(50), SetComment TEXT, ShowHP BIT, SortNo INT);
+CREATE TABLE SearchConditions (SetID INT, CondID INT, CondType INT, WebName TEXT, WebName2 TEXT, TextData1 TEXT, TextData2 TEXT, TextData3 TEXT, LocalName TEXT);
+
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (101, 0, 0, 'M-101', 'マンション', 'グリーンハイツ', '東京都新宿区西新宿1-1', 1, '中央線', 1, '新宿', 5, 85000, 5000, 1, 1, 3, 1, '1LDK', 40.5, 3, 8, '2024-04-01 00:00:00', '2024-05-01 00:00:00', '0110', '10', 0, '2024-06-01 10:00:00', '鍵は管理会社', 1);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (102, 0, 0, 'M-102', 'アパート', 'メゾン中野', '東京都中野区中野2-2', 1, '中央線', 2, '中野', 8, 62000, 3000, 0, 1, 1, 1, '1K', 22.0, 2, 2, '2024-04-02 00:00:00', '2024-05-02 00:00:00', '1000', '', 0, '2024-06-02 10:00:00', '', 1);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (103, 1, 0, 'M-103', 'マンション', '非公開レジデンス', '東京都杉並区高円寺3-3', 1, '中央線', 3, '高円寺', 6, 99000, 6000, 2, 2, 4, 2, '2LDK', 55.0, 5, 10, '2024-04-03 00:00:00', '2024-05-03 00:00:00', '', '', 0, '2024-06-03 10:00:00', '', 0);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (201, 0, 1, 'B-201', '店舗', '新宿ビル1F', '東京都新宿区新宿4-4', 1, '中央線', 1, '新宿', 3, 300000, 20000, 0, 6, NULL, NULL, NULL, 80.0, 1, 5, '2024-04-04 00:00:00', '2024-05-04 00:00:00', '010', '1', 0, '2024-06-04 10:00:00', '', 1);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (202, 0, 1, 'B-202', '事務所', '中野オフィス', '東京都中野区中野5-5', 1, '中央線', 2, '中野', 4, 180000, 10000, 0, 4, NULL, NULL, NULL, 50.0, 3, 6, '2024-04-05 00:00:00', '2024-05-05 00:00:00', '', '', 0, '2024-06-05 10:00:00', '', 1);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (301, 0, 2, 'P-301', '月極', '西新宿パーキング', '東京都新宿区西新宿6-6', 1, '中央線', 1, '新宿', 7, 30000, 0, 0, 1, NULL, NULL, NULL, 12.5, NULL, NULL, '2024-04-06 00:00:00', '2024-05-06 00:00:00', '1', '', 0, '2024-06-06 10:00:00', '', 1);
+INSERT INTO T_取扱物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (302, 0, 2, 'P-302', '月極', '中野駐車場', '東京都中野区中野7-7', 1, '中央線', 2, '中野', 9, 22000, 0, 0, 1, NULL, NULL, NULL, 12.5, NULL, NULL, '2024-04-07 00:00:00', '2024-05-07 00:00:00', '', '', 3, '2024-06-07 10:00:00', '', 1);
+INSERT INTO T_不要物件 (物件番号, 物件分類, 種別, 物件コード, タイプ, 物件名, 住所1, 沿線番号, 沿線, 駅番号, 駅名, 徒歩, 賃料, 共益費_管理費, 礼金, 敷金, 間取番号, 部屋数, 間取, 面積㎡, 階, 階建, 登録日, 確認日, 特色コード, 特選コード, 公開オプション, 編集日, フリー1, HP公開) VALUES (104, 1, 0, 'M-104', 'マンション', '成約済みコーポ', '東京都中野区野方8-8', 1, '中央線', 2, '中野', 12, 58000, 2000, 0, 0, 1, 1, '1K', 20.0, 1, 2, '2023-04-01 00:00:00', '2023-05-01 00:00:00', '', '', 0, '2024-06-08 10:00:00', '', 1);
+INSERT INTO T_取扱物件諸費用 VALUES (101, 1, '鍵交換費用', 15000), (101, 2, '消毒費用', 10000), (201, 1, '看板設置費', 30000);
+INSERT INTO 緯度経度マスタ VALUES (1, 101, 35.6896, 139.6922, 1, 0, '新宿駅', '駅まで徒歩5分', 1), (2, 201, 35.6909, 139.7003, 1, 0, '新宿三丁目', '', 1);
+INSERT INTO 画像マスタ VALUES (1, 101, 1, 1, 1, 0, '外観', '外観'), (2, 101, 2, 21, 1, 0, '室内', '室内'), (3, 201, 2, 2, 1, 1, '店内', '店内'), (4, 301, 1, 1, 1, 0, '入口', '');
+INSERT INTO 物件削除履歴 VALUES (105, '2024-06-09 10:00:00');
+INSERT INTO 沿線マスタ VALUES (1, '中央線', 1, 'JR中央線'), (2, '京王線', 2, '京王線');
+INSERT INTO 駅名マスタ VALUES (1, 1, '新宿', '新宿', 1, 1, 1, 1, 0, 0, 0), (1, 2, '中野', '中野', 2, 1, 0, 1, 1, 1, 1), (1, 3, '高円寺', '高円寺', 3, 0, 0, 0, 1, 1, 1), (2, 1, '笹塚', '笹塚', 1, 1, 1, 0, 1, 1, 0), (2, 2, '明大前', '明大前', 2, 0, 1, 0, 0, 1, 0);
+INSERT INTO B_間取マスタ VALUES (1, '1K', 1), (2, '1DK', 2), (3, '1LDK', 3), (4, '2LDK', 4);
+INSERT INTO 特色マスタ VALUES (1, 0, 1, 'オートロック', 1, 0), (2, 0, 2, 'バストイレ別', 1, 1), (3, 0, 3, 'ペット可', 1, 2), (4, 1, 1, '駅前', 1, 0), (5, 1, 2, '角地', 1, 1), (6, 2, 1, '屋根付き', 1, 0);
+INSERT INTO 特選マスタ VALUES (11, 0, 0, '新築'), (12, 1, 0, '新着'), (13, 2, 0, 'おすすめ');
+INSERT INTO ランクマスタ VALUES (6, 1, 'マンション', 1), (6, 2, 'アパート', 2), (17, 1, '店舗', 1), (17, 2, '事務所', 2), (22, 1, '月極', 1);
+INSERT INTO 業者マスタ VALUES (1, '新宿不動産', 'シンジュクフドウサン', '03-0000-0001', '03-0000-0002', 'info@example.com', 'http://example.com/', 1, '160-0023', '東京都新宿区西新宿1-1'), (2, '管理会社', 'カンリガイシャ', '03-0000-0003', '', '', '', 5, '', '');
+INSERT INTO Category VALUES (1, 0, '設備', 1), (1, 1, '立地', 1);
+INSERT INTO Trait VALUES (1, 0, 1, 'オートロック', 1, 1), (1, 0, 2, 'バストイレ別', 2, 2), (1, 1, 4, '駅前', 4, 1), (1, 0, 99, '削除済み特色', 99, 3);
+INSERT INTO CategoryType VALUES (1, 0, '集合住宅', 1), (1, 1, 'オフィス', 1);
+INSERT INTO Kind VALUES (1, 0, 'マンション', 6, 1, 1), (1, 0, 'アパート', 6, 2, 2), (1, 1, '事務所', 17, 2, 1);
+INSERT INTO Recommend VALUES (101, 0, 'グリーンハイツ', '東京都新宿区西新宿1-1', 1), (201, 1, '新宿ビル1F', '東京都新宿区新宿4-4', 1), (999, 0, '削除済み物件', '', 2);
+INSERT INTO SearchSet VALUES (1, 0, '10万円以下', '家賃5万～10万円' || char(13) || char(10) || 'の物件', 1, 1), (2, 0, 'ペット可', 'ペットと暮らせる物件', 0, 2), (3, 2, '駅近駐車場', '', 1, 1), (4, 1, '条件なし', '', 0, 1);
+INSERT INTO SearchConditions VALUES (1, 0, 6, '賃料', '', '50000', '100000', '', '賃料'), (2, 0, 8, 'tokusyoku_id', '', '3', '', '', '特色コード'), (2, 1, 8, 'tokusyoku_id', '', '98', '', '', '特色コード'), (3, 0, 14, '徒歩', '距離', '', '10', '', '徒歩');
