@@ -451,8 +451,6 @@ Partial Public Class frmSettings
         grdLine.Columns("clmLine").DataPropertyName = "表示名"
 
         grdLine.Columns("clmEnsen_no").Visible = False
-        ' Mono は現在セルの列を隠すと現在セルを外す（.NET は隣の列へ移す）ため、先頭行の表示列に戻す。
-        If grdLine.CurrentCell Is Nothing AndAlso grdLine.RowCount > 0 Then grdLine.CurrentCell = grdLine("clmLine", 0)
 
         grdStation_show()
 

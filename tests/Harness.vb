@@ -49,13 +49,9 @@ Public Module Harness
         End Using
     End Function
 
-    ''' <summary>Private なメンバー（ハンドラ、フィールド）を名前で呼ぶ・読む。</summary>
+    ''' <summary>Private なメンバー（ハンドラ）を名前で呼ぶ。</summary>
     Public Function CallPrivate(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
-    End Function
-
-    Public Function Field(ByVal target As Object, ByVal name As String) As Object
-        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
     End Function
 
     Public Sub Click(ByVal form As Object, ByVal handler As String)

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class SettingsTests
 
     ' 各種設定を開き、steps をその画面で行ってから閉じる（steps の中で開くダイアログには answers を返す）。
