@@ -182,10 +182,6 @@ Public Class cEnc
         End Try
     End Function
 
-    <DllImport("KERNEL32.DLL", EntryPoint:="GetPrivateProfileString", CharSet:=CharSet.Auto)> _
-    Public Shared Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    End Function
-
     Public Shared Function GetIniString(ByVal FileName As String, ByVal AppName As String, ByVal KeyName As String, Optional ByVal DefaultData As String = "") As String
         Dim Str As System.Text.StringBuilder = New System.Text.StringBuilder()
         Dim Num As Integer = 0

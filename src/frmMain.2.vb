@@ -459,18 +459,18 @@ Partial Public Class frmMain
                     'Domainがある場合
                     If _dsXML_Srv.Tables("domain") IsNot Nothing Then
                         'domainに値がある場合
-                        If cEnc.DecryptString(_dsXML_Srv.Tables("domain").Rows(0)("name").ToString, "YOUR_DECRYPTION_KEY") <> "" Then
+                        If cEnc.DecryptString(_dsXML_Srv.Tables("domain").Rows(0)("name").ToString, frmServer.ak) <> "" Then
                             ' A non-empty decrypted domain name takes precedence. Otherwise the
                             ' ftp sv value is used.
-                            _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("domain").Rows(0)("name").ToString, "YOUR_DECRYPTION_KEY")
+                            _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("domain").Rows(0)("name").ToString, frmServer.ak)
                         Else
-                            _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("ftp").Rows(0)("sv").ToString, "YOUR_DECRYPTION_KEY")
+                            _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("ftp").Rows(0)("sv").ToString, frmServer.ak)
                         End If
 
                     Else
 
                         '既存のFTP設定から保存を行う
-                        _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("ftp").Rows(0)("sv").ToString, "YOUR_DECRYPTION_KEY")
+                        _srv_add = cEnc.DecryptString(_dsXML_Srv.Tables("ftp").Rows(0)("sv").ToString, frmServer.ak)
 
                     End If
 

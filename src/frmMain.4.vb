@@ -752,9 +752,9 @@ Partial Public Class frmMain
 
             sMap = "[map]" + vbNewLine
             ' The flags go through StringToBool, while limit below is written exactly as stored.
-            sMap += "show=" + StringToBool(ds.Tables("Map").Rows(0).Item("show").ToString) + vbNewLine
+            sMap += "show=" & StringToBool(ds.Tables("Map").Rows(0).Item("show").ToString) & vbNewLine
 
-            sMap += "list=" + StringToBool(ds.Tables("MapList").Rows(0).Item("show").ToString) + vbNewLine
+            sMap += "list=" & StringToBool(ds.Tables("MapList").Rows(0).Item("show").ToString) & vbNewLine
 
 
             sMap += "limit=" + ds.Tables("MapList").Rows(0).Item("limit").ToString + vbNewLine
@@ -799,13 +799,13 @@ Partial Public Class frmMain
             'code_use.ini
             Dim sCodeUse As String = ""
             sCodeUse = "[code_use]" + vbNewLine
-            sCodeUse += "code_use=" + StringToBool(ds.Tables("CodeUse").Rows(0).Item("use").ToString) + vbNewLine
+            sCodeUse += "code_use=" & StringToBool(ds.Tables("CodeUse").Rows(0).Item("use").ToString) & vbNewLine
 
             '======================================
             'slidetoggle.ini
             Dim sSts As String = ""
             sSts = "[slidetoggle]" + vbNewLine
-            sSts = "slidetoggleopen=" + StringToBool(ds.Tables("SlideToggle").Rows(0).Item("open").ToString) + vbNewLine
+            sSts += "slidetoggleopen=" & StringToBool(ds.Tables("SlideToggle").Rows(0).Item("open").ToString) & vbNewLine
 
             '======================================
             'account.ini
@@ -817,7 +817,7 @@ Partial Public Class frmMain
             ' The account value is written raw, unlike the StringToBool flags beside it.
             sActCr += "account=" + ac.Tables("Create").Rows(0).Item("show").ToString + vbNewLine
             sActCr += "membershow=""" + ac.Tables("Member").Rows(0).Item("restriction").ToString + """" + vbNewLine
-            sActCr += "notloginshow=" + StringToBool(ac.Tables("Login").Rows(0).Item("show").ToString) + vbNewLine
+            sActCr += "notloginshow=" & StringToBool(ac.Tables("Login").Rows(0).Item("show").ToString) & vbNewLine
             sActCr += "regurl=""" + ac.Tables("Reg").Rows(0).Item("url").ToString + """" + vbNewLine
             sActCr += "regurl_s=""" + ac.Tables("Reg").Rows(0).Item("url_s").ToString + """" + vbNewLine
 
@@ -835,7 +835,7 @@ Partial Public Class frmMain
                     ds2.ReadXml(gPath + "dyn\srv.xml")
                     sSrv = "[static]" + vbNewLine
                     sSrv += "staticpath=""" + cEnc.DecryptString(ds2.Tables("static").Rows(0).Item("path").ToString,
-                                                                    "DECRYPTION_KEY_PLACEHOLDER") + """" + vbNewLine
+                                                                    frmServer.ak) + """" + vbNewLine
 
                 Catch ex As Exception
                     Throw ex
@@ -850,20 +850,20 @@ Partial Public Class frmMain
             'dateshow.ini
             Dim sDate As String = ""
             sDate = "[dateshow]" + vbNewLine
-            sDate += "dateshow=" + StringToBool(ds.Tables("DateShow").Rows(0).Item("show").ToString) + vbNewLine
+            sDate += "dateshow=" & StringToBool(ds.Tables("DateShow").Rows(0).Item("show").ToString) & vbNewLine
             sDate += "period=""" + cEnc.GetIniString(gPath + "System\SysCfg.ini", "Option", "KakuninYotei", "14") + """" + vbNewLine
 
             '======================================
             'inquirytype.ini
             Dim sInqTp As String = ""
             sInqTp = "[inquirytype]" + vbNewLine
-            sInqTp += "inquirytype=" + StringToBool(ds.Tables("Inquiry").Rows(0).Item("detail").ToString) + vbNewLine
+            sInqTp += "inquirytype=" & StringToBool(ds.Tables("Inquiry").Rows(0).Item("detail").ToString) & vbNewLine
 
             '======================================
             'youtube.ini
             Dim sYoutube As String = ""
             sYoutube = "[youtube]" + vbNewLine
-            sYoutube += "youtubeshow=" + StringToBool(ds.Tables("Youtube").Rows(0).Item("show").ToString) + vbNewLine
+            sYoutube += "youtubeshow=" & StringToBool(ds.Tables("Youtube").Rows(0).Item("show").ToString) & vbNewLine
 
             ' The dyn.ini files differ by target. Only release\s gets code_use and slidetoggle,
             ' the secure copies omit youtube, and the secure \s and \t copies put kind before
@@ -1225,33 +1225,33 @@ Partial Public Class frmMain
                     sssl = cEnc.FileRead(gPath + "dyn\connect\my_connect.php", False)
                     ' A non-empty svt replaces sv as the host in the connection files. User and
                     ' password always come from nm and ps.
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        sssl = Replace(sssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak) <> "" Then
+                        sssl = Replace(sssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak))
                     Else
-                        sssl = Replace(sssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sssl = Replace(sssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, frmServer.ak))
                     End If
 
-                    sssl = Replace(sssl, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    sssl = Replace(sssl, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    sssl = Replace(sssl, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
+                    sssl = Replace(sssl, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, frmServer.ak))
 
 
                     '「_c」追加
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, frmServer.ak) <> "" Then
 
-                        sssl = Replace(sssl, "[[ %db_name_c% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sssl = Replace(sssl, "[[ %db_name_c% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, frmServer.ak))
                     Else
 
                         ' An empty cdb, bdb or acdb falls back to a fixed prefix plus the
                         ' decrypted SQL user name, in all three connection templates.
-                        sssl = Replace(sssl, "[[ %db_name_c% ]]", "dreamc_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sssl = Replace(sssl, "[[ %db_name_c% ]]", "dreamc_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
                     End If
 
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, frmServer.ak) <> "" Then
 
-                        sssl = Replace(sssl, "[[ %db_name_b% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sssl = Replace(sssl, "[[ %db_name_b% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, frmServer.ak))
                     Else
 
-                        sssl = Replace(sssl, "[[ %db_name_b% ]]", "dreamb_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sssl = Replace(sssl, "[[ %db_name_b% ]]", "dreamb_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
                     End If
 
 
@@ -1267,28 +1267,28 @@ Partial Public Class frmMain
                     sacssl = cEnc.FileRead(gPath + "dyn\connect\my_connect_ac.php", False)
                     sacssl2 = cEnc.FileRead(gPath + "dyn\connect\my_connect_ac2.php", False)
 
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        sacssl = Replace(sacssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                        sacssl2 = Replace(sacssl2, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak) <> "" Then
+                        sacssl = Replace(sacssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak))
+                        sacssl2 = Replace(sacssl2, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak))
 
                     Else
-                        sacssl = Replace(sacssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                        sacssl2 = Replace(sacssl2, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sacssl = Replace(sacssl, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, frmServer.ak))
+                        sacssl2 = Replace(sacssl2, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, frmServer.ak))
 
                     End If
 
-                    sacssl = Replace(sacssl, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    sacssl2 = Replace(sacssl2, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    sacssl = Replace(sacssl, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    sacssl2 = Replace(sacssl2, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
+                    sacssl = Replace(sacssl, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
+                    sacssl2 = Replace(sacssl2, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
+                    sacssl = Replace(sacssl, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, frmServer.ak))
+                    sacssl2 = Replace(sacssl2, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, frmServer.ak))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, frmServer.ak) <> "" Then
 
-                        sacssl = Replace(sacssl, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                        sacssl2 = Replace(sacssl2, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sacssl = Replace(sacssl, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, frmServer.ak))
+                        sacssl2 = Replace(sacssl2, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, frmServer.ak))
                     Else
 
-                        sacssl = Replace(sacssl, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                        sacssl2 = Replace(sacssl2, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        sacssl = Replace(sacssl, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
+                        sacssl2 = Replace(sacssl2, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
 
                     End If
 
@@ -1305,37 +1305,37 @@ Partial Public Class frmMain
                     Dim adb As String = ""
                     adb = cEnc.FileRead(gPath + "dyn\connect\dream.ini.php", False)
 
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        adb = Replace(adb, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak) <> "" Then
+                        adb = Replace(adb, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("svt").ToString, frmServer.ak))
                     Else
-                        adb = Replace(adb, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        adb = Replace(adb, "[[ %server% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("sv").ToString, frmServer.ak))
                     End If
 
-                    adb = Replace(adb, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
-                    adb = Replace(adb, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    adb = Replace(adb, "[[ %user% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
+                    adb = Replace(adb, "[[ %password% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("ps").ToString, frmServer.ak))
 
                     '「_c」追加
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        adb = Replace(adb, "[[ %db_name_c% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, frmServer.ak) <> "" Then
+                        adb = Replace(adb, "[[ %db_name_c% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("cdb").ToString, frmServer.ak))
 
                     Else
 
-                        adb = Replace(adb, "[[ %db_name_c% ]]", "dreamc_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        adb = Replace(adb, "[[ %db_name_c% ]]", "dreamc_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
                     End If
 
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        adb = Replace(adb, "[[ %db_name_b% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, frmServer.ak) <> "" Then
+                        adb = Replace(adb, "[[ %db_name_b% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("bdb").ToString, frmServer.ak))
 
                     Else
 
-                        adb = Replace(adb, "[[ %db_name_b% ]]", "dreamb_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        adb = Replace(adb, "[[ %db_name_b% ]]", "dreamb_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
                     End If
-                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, "DECRYPTION_KEY_PLACEHOLDER") <> "" Then
-                        adb = Replace(adb, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    If cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, frmServer.ak) <> "" Then
+                        adb = Replace(adb, "[[ %db_name_ac% ]]", cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("acdb").ToString, frmServer.ak))
 
                     Else
 
-                        adb = Replace(adb, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                        adb = Replace(adb, "[[ %db_name_ac% ]]", "dreamac_" + cEnc.DecryptString(dsSrv.Tables("sql").Rows(0).Item("nm").ToString, frmServer.ak))
                     End If
 
                     ' ac was read from acr.xml earlier and is released only after this block, so
@@ -1362,7 +1362,7 @@ Partial Public Class frmMain
                     adb = Replace(adb, "[[ %mail_sign% ]]", ac.Tables("AutoAcMail").Rows(0).Item("sign").ToString)
                     adb = Replace(adb, "[[ %from_adr% ]]", sToMail)
                     adb = Replace(adb, "[[ %from_name% ]]", sName)
-                    adb = Replace(adb, "[[ %static_path% ]]", cEnc.DecryptString(dsSrv.Tables("static").Rows(0).Item("path").ToString, "DECRYPTION_KEY_PLACEHOLDER"))
+                    adb = Replace(adb, "[[ %static_path% ]]", cEnc.DecryptString(dsSrv.Tables("static").Rows(0).Item("path").ToString, frmServer.ak))
 
 
                     cEnc.FileWrite(gPath + "dyn\admin_page\lib\dream.ini.php", adb, False)
@@ -1411,9 +1411,9 @@ Partial Public Class frmMain
                 Try
                     ds4.ReadXml(gPath & "dyn\srv.xml")
 
-                    sv = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER")
-                    nm = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER")
-                    ps = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER")
+                    sv = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("sv").ToString, frmServer.ak)
+                    nm = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("nm").ToString, frmServer.ak)
+                    ps = cEnc.DecryptString(ds4.Tables("ftp").Rows(0).Item("ps").ToString, frmServer.ak)
                     ' ts is in seconds and is passed on in milliseconds, so 30 becomes 30000. An
                     ' empty or non-numeric value throws and counts as a failed transfer, even for
                     ' local export.
@@ -1630,20 +1630,20 @@ Partial Public Class frmMain
                                     Dim ps As String = ""
                                     Dim ts As Integer
 
-                                    sv = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("sv").ToString, "DECRYPTION_KEY_PLACEHOLDER")
-                                    nm = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("nm").ToString, "DECRYPTION_KEY_PLACEHOLDER")
-                                    ps = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("ps").ToString, "DECRYPTION_KEY_PLACEHOLDER")
+                                    sv = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("sv").ToString, frmServer.ak)
+                                    nm = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("nm").ToString, frmServer.ak)
+                                    ps = cEnc.DecryptString(ds5.Tables("ftp").Rows(0).Item("ps").ToString, frmServer.ak)
                                     ts = CInt(ds5.Tables("ftp").Rows(0).Item("ts").ToString)
 
                                     ' The non-\s image pass runs first (last argument False). The
                                     ' second pass (True) runs only if the first succeeded, and
                                     ' both use the transfer timeout in milliseconds.
-                                    bFtp = LoadFtpImg(sv, nm, ps, lastOldImgNo, cEnc.DecryptString(ds5.Tables("static").Rows(0).Item("path").ToString, "DECRYPTION_KEY_PLACEHOLDER"), bMirror, ts * 1000, False)
+                                    bFtp = LoadFtpImg(sv, nm, ps, lastOldImgNo, cEnc.DecryptString(ds5.Tables("static").Rows(0).Item("path").ToString, frmServer.ak), bMirror, ts * 1000, False)
 
                                     If bFtp = True Then
 
                                         'S
-                                        bFtp = LoadFtpImg(sv, nm, ps, lastSmfImgNo, cEnc.DecryptString(ds5.Tables("static").Rows(0).Item("path").ToString, "DECRYPTION_KEY_PLACEHOLDER"), bMirror, ts * 1000, True)
+                                        bFtp = LoadFtpImg(sv, nm, ps, lastSmfImgNo, cEnc.DecryptString(ds5.Tables("static").Rows(0).Item("path").ToString, frmServer.ak), bMirror, ts * 1000, True)
 
                                     End If
 

@@ -13,10 +13,10 @@ Public Class frmServer
     Private Const secDir As String = "secure"
 
     ''' <summary>
-    ''' Key passed to every cEnc call. AllSave writes srv.xml with it and InitSet reads srv.xml back
-    ''' with it, so both must use the same value.
+    ''' Key passed to every cEnc call. AllSave writes srv.xml with it, and InitSet and every other
+    ''' reader of srv.xml read it back with it, so all must use the same value.
     ''' </summary>
-    Private Const ak As String = "YOUR_ENCRYPTION_KEY"
+    Friend Const ak As String = "YOUR_ENCRYPTION_KEY"
 
     Private DsServer As New DataSet
     Private DtSSL As DataTable

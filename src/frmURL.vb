@@ -29,13 +29,13 @@ Public Class frmURL
                 ' The stored domain name wins when its table exists and it decrypts to non-empty
                 ' text; otherwise the FTP server name is used as the host.
                 If ds.Tables("domain") IsNot Nothing Then
-                    If cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY") <> "" Then
-                        domain = cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY")
+                    If cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, frmServer.ak) <> "" Then
+                        domain = cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, frmServer.ak)
                     Else
-                        domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, "ENCRYPTION_KEY")
+                        domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, frmServer.ak)
                     End If
                 Else
-                    domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, "ENCRYPTION_KEY")
+                    domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, frmServer.ak)
                 End If
 
                 ' A blank or whitespace-only host counts as unset and gives the same result as a

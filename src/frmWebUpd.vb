@@ -39,10 +39,10 @@ Public Class frmWebUpd
             Dim ds As DataSet = New DataSet
             ds.ReadXml(gPath & gHomeDir & "\srv.xml")
 
-            If cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY") <> "" Then
-                domain = cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, "ENCRYPTION_KEY")
+            If cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, frmServer.ak) <> "" Then
+                domain = cEnc.DecryptString(ds.Tables("domain").Rows(0).Item("name").ToString, frmServer.ak)
             Else
-                domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, "ENCRYPTION_KEY")
+                domain = cEnc.DecryptString(ds.Tables("ftp").Rows(0).Item("sv").ToString, frmServer.ak)
             End If
 
             path = ""

@@ -10,6 +10,9 @@ Public Module Harness
 
     Public ReadOnly Dir As String = Application.StartupPath & "/"
 
+    ''' <summary>サイトの Web サーバのスタンドイン（tests/run が stubs/site.sh で動かす FTP と HTTPS）のルート</summary>
+    Public ReadOnly Site As String = Dir & "../../site/"
+
     ''' <summary>dyn と db を消し、dyn.zip とホストのデータベース（スタンドイン）だけがある初回の状態にする。</summary>
     Public Sub NewProgramFolder()
         For Each d As String In {"dyn", "db", "dyn_export"}
@@ -33,6 +36,38 @@ Public Module Harness
             Answering(Sub() Click(f, "frmMain_Shown"), "沿線・駅", "Yes")
         End Using
     End Sub
+
+    ''' <summary>サイトのルートを空にし、サーバ設定に FTP 127.0.0.1（独自SSL）と password を保存する。</summary>
+    Public Sub ServerSaved(ByVal f As frmMain, ByVal password As String)
+        For Each d As String In Directory.GetDirectories(Site)
+            Directory.Delete(d, True)
+        Next
+        Answering(Sub() Click(f, "btnServer_Click"),
+                  CType(Sub(s As Form)
+                            Dim sv As frmServer = DirectCast(s, frmServer)
+                            sv.txtFtpServer.Text = "127.0.0.1"
+                            sv.txtFtpID.Text = "dynhp"
+                            sv.txtFtpPass.Text = password
+                            sv.txtMySqlID.Text = "dbuser"
+                            sv.txtMySqlPass.Text = "dbpass"
+                            sv.rdbSSL2.Checked = True
+                            sv.btnSave.PerformClick()
+                            sv.Close()
+                        End Sub, Action(Of Form)))
+    End Sub
+
+    ''' <summary>Web データベース更新の画面が結果のページを読み込むまで待って閉じる答え（OK なら画面が自分で閉じる）。</summary>
+    Public Function PageLoaded() As Action(Of Form)
+        Return Sub(f)
+                   Dim t As New Timer With {.Interval = 100}
+                   AddHandler t.Tick, Sub()
+                                          If DirectCast(f, frmWebUpd).wbUpd.Document Is Nothing Then Return
+                                          t.Stop()
+                                          If f.Visible Then f.Close()
+                                      End Sub
+                   t.Start()
+               End Sub
+    End Function
 
     ''' <summary>種別などのラジオボタンを選んで OK を押す答え。</summary>
     Public Function Choose(ByVal radio As String) As Action(Of Form)
