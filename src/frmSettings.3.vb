@@ -64,6 +64,14 @@ Partial Public Class frmSettings
     DirectCast(sender, DataGridView).BindingContext = New BindingContext
   End Sub
 
+  ' Mono は画像の列の DBNull（アイコンの無い検索条件セット）を描くと例外になる（.NET は空で描く）ため、空にして描かせる。
+  Private Sub grdSearchSet_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grdSearchSet.CellFormatting
+    If TypeOf e.Value Is DBNull AndAlso grdSearchSet.Columns(e.ColumnIndex).Name = "clmIcon" Then
+      e.Value = Nothing
+      e.FormattingApplied = True
+    End If
+  End Sub
+
   ''' <summary>コンポーネントの初期処理</summary>
   Public Sub InitSet()
 
@@ -103,6 +111,8 @@ Partial Public Class frmSettings
 
       TabControl.TabPages("tabFixedKey").Visible = True
 
+      ' Mono は表を初めて表示するときに窓を作って結び直す（.NET はしない）ため、行の非表示が消えないよう先に窓を作る。
+      grdFixedKey.Handle.ToString()
       fSet8()
       fSet9()
       fSet10()
@@ -110,6 +120,11 @@ Partial Public Class frmSettings
       TabControl.TabPages("tabKind").Visible = True
       TabControl.TabPages("tabTrait").Visible = True
       TabControl.TabPages("tabRecommend").Visible = True
+
+      ' 同じく結び直しでチェックの列が空になり、後の色付けが特色やタイプの行を足してしまうため、読込中のうちに窓を作っておく。
+      For Each grd As DataGridView In {grdCondValue, grdTypeCategory, grdType, grdKind, grdCategory, grdTokusyoku, grdTrait, grdSearchSet, grdBukken, grdRecommend}
+        grd.Handle.ToString()
+      Next
 
       GridColorChange()
       GridColorChange2()

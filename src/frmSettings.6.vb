@@ -45,6 +45,7 @@ Partial Public Class frmSettings
                     If findFlg Then Exit For
                 Next
 
+                ' Mono は同じ値を入れても CellValueChanged を起こす（.NET は起こさない）ため、チェックは値が変わるときだけ入れる。
                 If findFlg Then
                     If selCateFlg Then
                         Me.grdTokusyoku.Rows(i).DefaultCellStyle.BackColor = Color.DarkOrange
@@ -52,11 +53,11 @@ Partial Public Class frmSettings
                         Me.grdTokusyoku.Rows(i).DefaultCellStyle.BackColor = Color.LightGray
                     End If
                     Me.grdTokusyoku.Rows(i).DefaultCellStyle.ForeColor = Color.White
-                    Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value = True
+                    If Not Equals(Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value, True) Then Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value = True
                 Else
                     Me.grdTokusyoku.Rows(i).DefaultCellStyle.BackColor = Color.White
                     Me.grdTokusyoku.Rows(i).DefaultCellStyle.ForeColor = Color.Black
-                    Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value = False
+                    If Not Equals(Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value, False) Then Me.grdTokusyoku.Rows(i).Cells("clmTokuCheck").Value = False
                 End If
 
                 ' Both flags must be reset here, or the next feature row inherits this row's

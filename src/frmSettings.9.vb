@@ -135,15 +135,15 @@ Partial Public Class frmSettings
             If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 ' The old image is disposed before the new one replaces it in the row.
-                If CType(grdSearchSet.DataSource, DataTable).Rows(e.RowIndex)(e.ColumnIndex).ToString <> "" Then
-                    Dim b As Image = CType(CType(grdSearchSet.DataSource, DataTable).Rows(e.RowIndex)(e.ColumnIndex), Image)
+                If CType(grdSearchSet.Rows(e.RowIndex).DataBoundItem, DataRowView).Row(e.ColumnIndex).ToString <> "" Then
+                    Dim b As Image = CType(CType(grdSearchSet.Rows(e.RowIndex).DataBoundItem, DataRowView).Row(e.ColumnIndex), Image)
                     b.Dispose()
                     b = Nothing
                 End If
 
                 '対象のファイルを既存のファイルにコピーしてから読込
                 File.Copy(OpenFileDialog.FileName, gPath & "dyn\work\p\images\SetIcon" & grdSearchSet("clmSetID", e.RowIndex).Value.ToString & ".png", True)
-                CType(grdSearchSet.DataSource, DataTable).Rows(e.RowIndex)(e.ColumnIndex) = CreateImage(gPath & "dyn\work\p\images\SetIcon" & grdSearchSet("clmSetID", e.RowIndex).Value.ToString & ".png")
+                CType(grdSearchSet.Rows(e.RowIndex).DataBoundItem, DataRowView).Row(e.ColumnIndex) = CreateImage(gPath & "dyn\work\p\images\SetIcon" & grdSearchSet("clmSetID", e.RowIndex).Value.ToString & ".png")
             End If
         End If
     End Sub
@@ -164,15 +164,15 @@ Partial Public Class frmSettings
     Private Sub tsmiDeleteIcon_Click(sender As Object, e As EventArgs) Handles tsmiDeleteIcon.Click
 
         If grdSearchSet.CurrentRow IsNot Nothing Then
-            If CType(grdSearchSet.DataSource, DataTable).Rows(grdSearchSet.CurrentRow.Index)("Icon").ToString <> "" Then
+            If CType(grdSearchSet.CurrentRow.DataBoundItem, DataRowView).Row("Icon").ToString <> "" Then
 
-                Dim a As Image = CType(CType(grdSearchSet.DataSource, DataTable).Rows(grdSearchSet.CurrentRow.Index)("Icon"), Image)
+                Dim a As Image = CType(CType(grdSearchSet.CurrentRow.DataBoundItem, DataRowView).Row("Icon"), Image)
                 a.Dispose()
                 a = Nothing
-                CType(grdSearchSet.DataSource, DataTable).Rows(grdSearchSet.CurrentRow.Index)("Icon") = Nothing
+                CType(grdSearchSet.CurrentRow.DataBoundItem, DataRowView).Row("Icon") = Nothing
 
                 ' The file is deleted immediately, not on save.
-                File.Delete(gPath & "dyn\work\p\images\SetIcon" & CType(grdSearchSet.DataSource, DataTable).Rows(grdSearchSet.CurrentRow.Index)("SetID").ToString & ".png")
+                File.Delete(gPath & "dyn\work\p\images\SetIcon" & CType(grdSearchSet.CurrentRow.DataBoundItem, DataRowView).Row("SetID").ToString & ".png")
             End If
         End If
 
@@ -636,6 +636,7 @@ Partial Public Class frmSettings
 
                 Next
 
+                ' Mono は同じ値を入れても CellValueChanged を起こす（.NET は起こさない）ため、チェックは値が変わるときだけ入れる。
                 If blnMatch = True Then
 
                     If blnSelect = True Then
@@ -645,11 +646,11 @@ Partial Public Class frmSettings
                     End If
 
                     grdType.Rows(ii).DefaultCellStyle.ForeColor = Color.White
-                    grdType.Rows(ii).Cells("clmTypeCheck").Value = True
+                    If Not Equals(grdType.Rows(ii).Cells("clmTypeCheck").Value, True) Then grdType.Rows(ii).Cells("clmTypeCheck").Value = True
                 Else
                     grdType.Rows(ii).DefaultCellStyle.BackColor = Color.White
                     grdType.Rows(ii).DefaultCellStyle.ForeColor = Color.Black
-                    grdType.Rows(ii).Cells("clmTypeCheck").Value = False
+                    If Not Equals(grdType.Rows(ii).Cells("clmTypeCheck").Value, False) Then grdType.Rows(ii).Cells("clmTypeCheck").Value = False
                 End If
 
                 ' The flags are reset for each rank row.

@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Reflection
+
 Public Class SettingsTests
 
     ' 各種設定を開き、steps をその画面で行ってから閉じる（steps の中で開くダイアログには answers を返す）。
@@ -35,6 +38,235 @@ Public Class SettingsTests
         Assert.Equal({True, True, True}, checks)
         Assert.Equal({202, 201}, listed)
         Assert.Equal({"駅近駐車場"}, sets)
+    End Sub
+
+    Private Shared Function Table(ByVal grd As DataGridView) As DataTable
+        Return DirectCast(grd.DataSource, DataTable)
+    End Function
+
+    ' 表のセルに text を入れた（変更あり）として入力検査のハンドラを呼び、取り消されたかを返す。Mono は IsCurrentCellDirty を
+    ' 立てないので、.NET が立てるのと同じく内部の印を立てて呼ぶ。
+    Private Shared Function Refused(ByVal f As frmSettings, ByVal grd As DataGridView, ByVal handler As String, ByVal text As String) As Boolean
+        Dim dirty As FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
+        grd.CurrentCell = grd(grd.CurrentCell.ColumnIndex, 0)
+        Dim e As DataGridViewCellValidatingEventArgs = DirectCast(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs),
+            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {grd.CurrentCell.ColumnIndex, 0, text}, Nothing), DataGridViewCellValidatingEventArgs)
+        dirty.SetValue(grd, True)
+        CallPrivate(f, handler, grd, e)
+        dirty.SetValue(grd, False)
+        Return e.Cancel
+    End Function
+
+    ' タブを順に表示する（Mono は表をここで初めて作る）。
+    Private Shared Sub ShowAllTabs(ByVal f As frmSettings)
+        For i As Integer = 0 To f.TabControl.TabCount - 1
+            f.TabControl.SelectedIndex = i
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ' サーバ設定を保存しておく（各種リンクとアカウント制限は dyn_srv.ini にも書く）。
+    Private Shared Sub ServerReady()
+        Started()
+        Using m As New frmMain
+            Answering(Sub() Click(m, "frmMain_Shown"))
+            ServerSaved(m, "dynhp-pass")
+        End Using
+    End Sub
+
+    ' 駅/地区表示: 駅の表示の印を保存し、静的ページと同期しないときは動的表示だけを変え、その設定を stations.xml に書く。
+    <Fact>
+    Public Sub StationTicksAreSavedWithTheSyncSetting()
+        Started()
+        Dim reopened As Boolean
+        InSettings(Sub(f)
+                       Table(f.grdStation).Select("駅名 = '高円寺'")(0)("HP表示") = True
+                       f.AllSave()
+                       f.chkStatic.Checked = True
+                       Table(f.grdStation).Select("駅名 = '新宿'")(0)("動的表示") = False
+                       f.AllSave()
+                   End Sub)
+        InSettings(Sub(f) reopened = f.chkStatic.Checked)
+        Assert.Equal(2L, Sql("SELECT HP表示 + 動的表示 FROM 駅名マスタ WHERE 駅名 = '高円寺'"))
+        Assert.Equal(1L, Sql("SELECT HP表示 + 動的表示 FROM 駅名マスタ WHERE 駅名 = '新宿'"))
+        Assert.Contains("<Sync>True</Sync>", File.ReadAllText(Dir & "dyn/stations.xml"))
+        Assert.True(reopened)
+    End Sub
+
+    ' 検索条件項目値: 値の一覧と表示種別を cond_base_settings.csv に書き、部品の雛形に選択肢を埋める。
+    <Fact>
+    Public Sub ConditionValuesGoToTheCsvAndTheParts()
+        Started()
+        Dim reopened As Integer
+        InSettings(Sub(f)
+                       Table(f.grdCondValue).Rows.Add(70000)
+                       f.chkSyubetu3.Checked = False
+                       f.AllSave()
+                   End Sub)
+        InSettings(Sub(f) reopened = Table(f.grdCondValue).Rows.Count)
+        Dim csv As String = File.ReadAllText(Dir & "dyn/work/p/settings/cond_base_settings.csv")
+        Assert.StartsWith("""sb"",""0/1""" & vbCrLf, csv)
+        Assert.Contains("""pricef"",""30000/50000/70000/100000""", csv)
+        Assert.Contains("<option value=""70000""[[ %pricef70000_sel% ]]>", File.ReadAllText(Dir & "dyn/work/p/parts/left_cond_base_set0.txt"))
+        Assert.Contains("[[ %walk-1_sel% ]]", File.ReadAllText(Dir & "dyn/work/s/parts/cond_set2.txt"))
+        Assert.Equal(4, reopened)
+    End Sub
+
+    ' 表の入力検査: 値の一覧は半角数字だけ、カテゴリ名は空と記号 " ' ~ ^ | ; を断る。
+    <Fact>
+    Public Sub GridInputRulesRefuseNonNumbersEmptyNamesAndSymbols()
+        Started()
+        Dim refusals As New List(Of Boolean)
+        Dim seen = InSettings(Sub(f)
+                                  refusals.Add(Refused(f, f.grdCondValue, "grdCondValue_CellValidating", "7万"))
+                                  refusals.Add(Refused(f, f.grdCondValue, "grdCondValue_CellValidating", "75000.5"))
+                                  refusals.Add(Refused(f, f.grdCategory, "grdCategory_CellValidating", ""))
+                                  refusals.Add(Refused(f, f.grdCategory, "grdCategory_CellValidating", "設備|2"))
+                                  refusals.Add(Refused(f, f.grdTypeCategory, "grdTypeCategory_CellValidating", "集合'住宅"))
+                                  refusals.Add(Refused(f, f.grdTypeCategory, "grdTypeCategory_CellValidating", "共同住宅"))
+                              End Sub)
+        Assert.Equal({True, False, True, True, True, False}, refusals)
+        Assert.Equal({"入力制限:半角数字以外は設定できません。", "入力制限:空文字は設定できません。"}, seen.Skip(1).Take(2))
+        Assert.Equal(5, seen.Count)
+    End Sub
+
+    ' タイプ表示: ランクをカテゴリから外し、カテゴリ名を変えると CategoryType と Kind を書き直す（タブを見ただけでは増えない）。
+    <Fact>
+    Public Sub TypeCategoriesAndRanksAreRewritten()
+        Started()
+        InSettings(Sub(f)
+                       ShowAllTabs(f)
+                       f.grdType.Rows(1).Cells("clmTypeCheck").Value = False
+                       Table(f.grdTypeCategory).Rows(0)("Category_name") = "共同住宅"
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal("マンション", Sql("SELECT group_concat(Kind_name) FROM Kind WHERE Syubetu = 0"))
+        Assert.Equal("共同住宅", Sql("SELECT Category_name FROM CategoryType WHERE Syubetu = 0"))
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Kind WHERE Syubetu = 1"))
+    End Sub
+
+    ' 特色表示: 特色をカテゴリに加え、表示名を付けると Category と Trait を書き直す（タブを見ただけでは増えない）。
+    <Fact>
+    Public Sub TraitsAreAddedWithTheirDisplayNames()
+        Started()
+        InSettings(Sub(f)
+                       ShowAllTabs(f)
+                       f.grdTokusyoku.Rows(2).Cells("clmTokuCheck").Value = True
+                       Table(f.grdTrait).Select("Origin_no = 3")(0)("Trait_name") = "ペット相談"
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal("オートロック,バストイレ別,ペット相談", Sql("SELECT group_concat(Trait_name) FROM (SELECT Trait_name FROM Trait WHERE Syubetu = 0 AND Category_no = 1 ORDER BY Origin_no)"))
+        Assert.Equal(4L, Sql("SELECT COUNT(*) FROM Trait"))
+    End Sub
+
+    ' 検索条件表示: 並べ替え、名前とコメント（名前は必須）、すべて表示、アイコンを SearchSet と画像に保存する。
+    <Fact>
+    Public Sub SearchSetsAreReorderedRenamedShownAndGetIcons()
+        Started()
+        Using b As New Drawing.Bitmap(16, 16)
+            b.Save(Dir & "icon.png", Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim icons As New List(Of Boolean)
+        Dim seen = InSettings(Sub(f)
+                                  f.grdSearchSet.CurrentCell = f.grdSearchSet(2, 1)
+                                  Click(f, "btnUP_Click")
+                                  CallPrivate(f, "grdSearchSet_CellDoubleClick", f.grdSearchSet, New DataGridViewCellEventArgs(2, 0))
+                                  Click(f, "tsmiAll_Click")
+                                  f.OpenFileDialog.FileName = Dir & "icon.png"
+                                  CallPrivate(f, "grdSearchSet_CellClick", f.grdSearchSet, New DataGridViewCellEventArgs(5, 0))
+                                  icons.AddRange(Table(f.grdSearchSet).Rows.Cast(Of DataRow).Select(Function(r) TypeOf r("Icon") Is Drawing.Image))
+                                  f.AllSave()
+                              End Sub,
+                              CType(Sub(c As Form)
+                                        Dim sc As frmSearchComment = DirectCast(c, frmSearchComment)
+                                        sc.txtSetName.Text = " "
+                                        sc.btnAccept.PerformClick()
+                                        sc.txtSetName.Text = "ペット歓迎"
+                                        sc.btnAccept.PerformClick()
+                                    End Sub, Action(Of Form)), "OK", "Open")
+        Assert.Equal("入力確認:検索条件名が空欄です。", seen(2))
+        Assert.Equal("ペット歓迎,10万円以下", Sql("SELECT group_concat(SetName) FROM (SELECT SetName FROM SearchSet WHERE Syubetu = 0 ORDER BY SortNo)"))
+        Assert.Equal(2L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE Syubetu = 0"))
+        Assert.Equal({False, True}, icons)
+        Assert.True(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
+    End Sub
+
+    ' メール送受信: アドレス、テンプレート、署名を settings.xml に書く。保存は fullupload を作り、作業中の画像を公開用へ写す。
+    <Fact>
+    Public Sub MailSettingsAreWritten()
+        Started()
+        Dim reopened As String = ""
+        InSettings(Sub(f)
+                       f.txtAddress.Text = "office@example.jp"
+                       f.txtSubject1.Text = "仮登録のお知らせ"
+                       f.txtSign.Text = "不動産サンプル 受付"
+                       f.AllSave()
+                   End Sub)
+        InSettings(Sub(f) reopened = f.txtAddress.Text)
+        Dim xml As String = File.ReadAllText(Dir & "dyn/settings.xml")
+        Assert.Contains("<adr>office@example.jp</adr>", xml)
+        Assert.Contains("<re-subject>仮登録のお知らせ</re-subject>", xml)
+        Assert.Contains("<sign>不動産サンプル 受付</sign>", xml)
+        Assert.Equal("office@example.jp", reopened)
+        Assert.True(File.Exists(Dir & "dyn/fullupload"))
+        Assert.True(File.Exists(Dir & "dyn/release/p/images/loading3.gif"))
+    End Sub
+
+    ' お勧め物件: 物件を加え、元からの物件を外すと Recommend を書き直す。
+    <Fact>
+    Public Sub RecommendedPropertiesAreAddedAndRemoved()
+        Started()
+        InSettings(Sub(f)
+                       f.grdBukken.CurrentCell = f.grdBukken(0, 0)
+                       Click(f, "btnAdd_Click")
+                       f.grdRecommend.CurrentCell = f.grdRecommend(0, 0)
+                       Click(f, "btnRemove_Click")
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal("102", Sql("SELECT group_concat(Bukken_no) FROM Recommend WHERE Syubetu = 0"))
+    End Sub
+
+    ' 各種リンク: PC とスマートフォンのリンクを links.xml に、スマートフォンのトップを dyn_srv.ini に書く。
+    <Fact>
+    Public Sub LinksAreWritten()
+        ServerReady()
+        InSettings(Sub(f)
+                       f.txtTop_PC.Text = "http://example.jp/"
+                       f.txtTop_SMF.Text = "http://example.jp/sp/"
+                       f.AllSave()
+                   End Sub)
+        Assert.Contains("<link>http://example.jp/sp/</link>", File.ReadAllText(Dir & "dyn/links.xml"))
+        Assert.Contains("top=""http://example.jp/sp/""", File.ReadAllText(Dir & "dyn_srv.ini"))
+        Assert.Contains("domain=""127.0.0.1""", File.ReadAllText(Dir & "dyn_srv.ini"))
+    End Sub
+
+    ' データ表示形式: 単位と代替文字を fixedkey.csv の四か所に書く。
+    <Fact>
+    Public Sub FixedKeyUnitsAreWrittenInFourPlaces()
+        Started()
+        InSettings(Sub(f)
+                       Table(f.grdFixedKey).Rows(0)("clmUnit") = "万円"
+                       f.AllSave()
+                   End Sub)
+        For Each p As String In {"work/p/settings", "work/s/settings", "secure/settings", "secure/s/settings"}
+            Assert.Contains("""[[ %賃料% ]]"",""賃料"",""万円"",""応相談"",""price""", File.ReadAllText(Dir & "dyn/" & p & "/fixedkey.csv"))
+        Next
+    End Sub
+
+    ' アカウント制限: 作成ページ、制限、登録ページの URL を acr.xml に、作成ページの設定を dyn_srv.ini に書く。
+    <Fact>
+    Public Sub AccountRestrictionIsWritten()
+        ServerReady()
+        InSettings(Sub(f)
+                       f.chkAcr.Checked = True
+                       f.rdbRestrictionMem.Checked = True
+                       f.txtRegPageURL.Text = "http://example.jp/reg"
+                       f.AllSave()
+                   End Sub)
+        Dim xml As String = File.ReadAllText(Dir & "dyn/acr.xml")
+        Assert.Contains("<restriction>1</restriction>", xml)
+        Assert.Contains("<url>http://example.jp/reg</url>", xml)
+        Assert.Contains("account=True", File.ReadAllText(Dir & "dyn_srv.ini"))
     End Sub
 
 End Class
