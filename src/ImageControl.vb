@@ -75,7 +75,6 @@ Public Class ImageControl
                     Me.picImage.ImageLocation = gPath & "dyn\work\p\images\" & _ImageName
                     ' The picture box reads the file itself in the background, so no stream is
                     ' kept here.
-                    Me.picImage.LoadAsync()
                 End If
             End If
         End Set
@@ -150,7 +149,6 @@ Public Class ImageControl
             If System.IO.File.Exists(gPath & "dyn\work\p\images\" & _ImageName) Then
                 Me.picImage.ImageLocation = gPath & "dyn\work\p\images\" & _ImageName
                 Try
-                    Me.picImage.LoadAsync()
                 Catch
                     MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
                     ' Restores the release copy of the same name over the work copy, then loads

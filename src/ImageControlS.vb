@@ -32,7 +32,6 @@ Public Class ImageControlS
             If _ImageName <> "" Then
                 If File.Exists(gPath & gImgPath & "\" & _ImageName) = True Then
                     Me.picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
-                    Me.picImage.LoadAsync()
                 End If
             End If
         End Set
@@ -130,7 +129,6 @@ Public Class ImageControlS
             '画像があれば画像コントロールに読み込む
             If File.Exists(gPath & gImgPath & "\" & _ImageName) = True Then
                 Me.picImage.ImageLocation = gPath & gImgPath & "\" & _ImageName
-                Me.picImage.LoadAsync()
             End If
         ElseIf _AnimeGif <> "" Then
             '画像があれば読み込む

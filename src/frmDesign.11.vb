@@ -390,6 +390,10 @@ Partial Public Class frmDesign
                 Me.DsDetailItemSMF = Nothing
                 Me.DsDetailItemSMF = New DataSet()
             End If
+            ' 見出しの三つも作り直す（古いものに読み足すと行が増え、XML が無いと表の名前が重なる）。
+            Me.DsTitleAnother = New DataSet()
+            Me.DsListTitleSMF = New DataSet()
+            Me.DsDetailTitleSMF = New DataSet()
 
             '-----------------------------------------
             'ユーザー設定を行う前に現在の状態を保持

@@ -69,6 +69,26 @@ Public Module Harness
                End Sub
     End Function
 
+    ''' <summary>
+    ''' 表の row 行のセルに text を入れた（変更あり）として入力検査のハンドラを呼び、取り消されたかを返す。
+    ''' Mono は IsCurrentCellDirty を立てないので、.NET が立てるのと同じく内部の印を立てて呼ぶ。
+    ''' </summary>
+    Public Function Refused(ByVal form As Object, ByVal grd As DataGridView, ByVal handler As String, ByVal text As String, Optional ByVal row As Integer = 0) As Boolean
+        Dim dirty As FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
+        grd.CurrentCell = grd(grd.CurrentCell.ColumnIndex, row)
+        Dim e As DataGridViewCellValidatingEventArgs = DirectCast(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs),
+            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {grd.CurrentCell.ColumnIndex, row, text}, Nothing), DataGridViewCellValidatingEventArgs)
+        dirty.SetValue(grd, True)
+        CallPrivate(form, handler, grd, e)
+        dirty.SetValue(grd, False)
+        Return e.Cancel
+    End Function
+
+    ''' <summary>Private なフィールド（DataSet など）を名前で読む。</summary>
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)
+    End Function
+
     ''' <summary>種別などのラジオボタンを選んで OK を押す答え。</summary>
     Public Function Choose(ByVal radio As String) As Action(Of Form)
         Return Sub(f)

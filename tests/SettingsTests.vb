@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 Public Class SettingsTests
 
@@ -42,19 +41,6 @@ Public Class SettingsTests
 
     Private Shared Function Table(ByVal grd As DataGridView) As DataTable
         Return DirectCast(grd.DataSource, DataTable)
-    End Function
-
-    ' 表のセルに text を入れた（変更あり）として入力検査のハンドラを呼び、取り消されたかを返す。Mono は IsCurrentCellDirty を
-    ' 立てないので、.NET が立てるのと同じく内部の印を立てて呼ぶ。
-    Private Shared Function Refused(ByVal f As frmSettings, ByVal grd As DataGridView, ByVal handler As String, ByVal text As String) As Boolean
-        Dim dirty As FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
-        grd.CurrentCell = grd(grd.CurrentCell.ColumnIndex, 0)
-        Dim e As DataGridViewCellValidatingEventArgs = DirectCast(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs),
-            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {grd.CurrentCell.ColumnIndex, 0, text}, Nothing), DataGridViewCellValidatingEventArgs)
-        dirty.SetValue(grd, True)
-        CallPrivate(f, handler, grd, e)
-        dirty.SetValue(grd, False)
-        Return e.Cancel
     End Function
 
     ' タブを順に表示する（Mono は表をここで初めて作る）。

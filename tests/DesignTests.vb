@@ -1,0 +1,236 @@
+Imports System.IO
+
+Public Class DesignTests
+
+    ' デザインを開き、steps をその画面で行ってから閉じる（steps の中で開くダイアログには answers を返す）。
+    Private Function InDesign(ByVal steps As Action(Of frmDesign), ParamArray answers() As Object) As List(Of String)
+        Dim all As New List(Of Object) From {
+            CType(Sub(s As Form)
+                      steps(DirectCast(s, frmDesign))
+                      s.Close()
+                  End Sub, Action(Of Form))}
+        all.AddRange(answers)
+        Using m As New frmMain
+            Answering(Sub() Click(m, "frmMain_Shown"))
+            Return Answering(Sub() Click(m, "btnDesign_Click"), all.ToArray())
+        End Using
+    End Function
+
+    Private Shared Function Tables(ByVal f As frmDesign, ByVal name As String) As DataTableCollection
+        Return DirectCast(Field(f, name), DataSet).Tables
+    End Function
+
+    Private Shared Function Text(ByVal path As String) As String
+        Return File.ReadAllText(Dir & "dyn/" & path)
+    End Function
+
+    Private Shared Function Png() As String
+        Using b As New Drawing.Bitmap(16, 16)
+            b.Save(Dir & "icon.png", Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return Dir & "icon.png"
+    End Function
+
+    ' 色、フォント、文言、表示の有無を design.xml と css に、色の設定画面の作成色を color.txt に書き、開き直すと戻る。
+    <Fact>
+    Public Sub ColoursFontsTextsAndFlagsAreSaved()
+        Started()
+        Dim reopened As String = ""
+        InDesign(Sub(f)
+                     f.ccMenuBack.txtColor.Text = "CC0000"
+                     f.nmcAllFont.Value = 15
+                     f.txtCompany.Text = "サンプル不動産"
+                     f.chkMap.Checked = False
+                     f.txtCustomFooter.Text = "<p>フッタ</p>"
+                     Click(f.ccMenuFont, "picColor_Click")
+                     Click(f, "btnSave_Click")
+                 End Sub, "OK")
+        InDesign(Sub(f) reopened = f.ccMenuBack.txtColor.Text)
+        Dim xml As String = Text("design.xml")
+        Assert.Contains("<backcolor>CC0000</backcolor>", xml)
+        Assert.Contains("<fontsize>15</fontsize>", xml)
+        Assert.Contains("<name>サンプル不動産</name>", xml)
+        Assert.Contains("<Map>" & vbCrLf & "    <show>False</show>", xml.Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+        Assert.Contains("#menu { background: #CC0000;", Text("work/p/css/common.css"))
+        Assert.Contains("font-size: 15px", Text("work/p/css/common.css"))
+        Assert.Equal("<p>フッタ</p>", Text("parts/custom_footer.txt"))
+        Assert.True(File.Exists(Dir & "dyn/color.txt"))
+        Assert.True(File.Exists(Dir & "dyn/fullupload"))
+        Assert.Equal("CC0000", reopened)
+    End Sub
+
+    ' 入力の決まり: 色は 16 進の文字だけを受け、足りない桁は 0 で埋める。一覧・詳細の幅の行は半角数字だけ。
+    <Fact>
+    Public Sub ColourAndWidthEntriesFollowTheRules()
+        Started()
+        Dim handled As New List(Of Boolean), padded As String = "", refusals As New List(Of Boolean)
+        Dim seen = InDesign(Sub(f)
+                                For Each c As Char In "gA5"
+                                    Dim k As New KeyPressEventArgs(c)
+                                    CallPrivate(f.ccMenuBack, "txtColor_KeyPress", f.ccMenuBack.txtColor, k)
+                                    handled.Add(k.Handled)
+                                Next
+                                f.ccMenuBack.txtColor.Text = "FA"
+                                CallPrivate(f.ccMenuBack, "txtColor_LostFocus", f.ccMenuBack.txtColor, EventArgs.Empty)
+                                padded = f.ccMenuBack.txtColor.Text
+                                refusals.Add(Refused(f, f.grdListHead, "grdHead_CellValidating", "9O", 3))
+                                refusals.Add(Refused(f, f.grdDetailHead, "grdHead_CellValidating", "", 3))
+                                refusals.Add(Refused(f, f.grdListHead, "grdHead_CellValidating", "120", 3))
+                            End Sub)
+        Assert.Equal({True, False, False}, handled)
+        Assert.Equal("FA0000", padded)
+        Assert.Equal({True, True, False}, refusals)
+        Assert.Equal({"デザイン設定", "入力制限:半角数字以外は設定できません。", "入力制限:空文字は設定できません。"}, seen)
+    End Sub
+
+    ' 画像の差し替え: 選んだ画像を作業用へ写し、保存で公開用へ。画像があっても画面は開ける。
+    <Fact>
+    Public Sub ReplacedImagesAreCopiedAndTheScreenReopens()
+        Started()
+        Dim icon As String = Png()
+        InDesign(Sub(f)
+                     f.icOneFavorite1.OpenFileDialog.FileName = icon
+                     Click(f.icOneFavorite1, "picImage_Click")
+                     f.icSmfHead.OpenFileDialog.FileName = icon
+                     Click(f.icSmfHead, "picImage_Click")
+                     Click(f, "btnSave_Click")
+                 End Sub, "Open", "Open")
+        Dim name As String = ""
+        Assert.Equal({"デザイン設定"}, InDesign(Sub(f) name = f.icOneFavorite1.ImageName))
+        Assert.Equal(File.ReadAllBytes(icon), File.ReadAllBytes(Dir & "dyn/release/p/images/" & name))
+        Assert.Equal(File.ReadAllBytes(icon), File.ReadAllBytes(Dir & "dyn/release/s/images/search-img.png"))
+    End Sub
+
+    ' PC の一覧の列: 見出しと項目を種別ごとに ListHead/ListItem.xml と eki_info_head・eki_info の部品に書く。
+    <Fact>
+    Public Sub PcListColumnsAreSavedForEachKind()
+        Started()
+        InDesign(Sub(f)
+                     Tables(f, "DsListHead")(1).Rows(0)(0) = "写真"
+                     Tables(f, "DsListItem")(0).Rows(1)(0) = "物件名"
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Contains("写真", Text("ListHead.xml"))
+        Assert.Contains("<th class=""col11"">写真", Text("work/p/parts/eki_info_head1.txt"))
+        Assert.Contains("<br>[[ %物件名% ]]", Text("work/p/parts/eki_info0.txt"))
+    End Sub
+
+    ' PC の詳細: 上部の見出しと項目、下部の表、別見出しを xml と detail_top・detail_bottom の部品に書く。
+    <Fact>
+    Public Sub PcDetailLayoutIsSaved()
+        Started()
+        InDesign(Sub(f)
+                     Tables(f, "DsDetailHead")(0).Rows(0)(0) = "家賃"
+                     Tables(f, "DsDetailBottom")(2).Rows(0)(0) = "区画"
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Contains("家賃", Text("DetailHead.xml"))
+        Assert.Contains("家賃", Text("work/p/parts/detail_top0.txt"))
+        Assert.Contains("<th>区画</th>", Text("work/p/parts/detail_bottom2.txt"))
+        Assert.True(File.Exists(Dir & "dyn/TitleAnother.xml"))
+    End Sub
+
+    ' スマートフォンの一覧: 名前と項目を ListItemSMF.xml と eki_info・favorite の部品に書く。
+    <Fact>
+    Public Sub SmartphoneListIsSaved()
+        Started()
+        InDesign(Sub(f)
+                     Tables(f, "DsListItemSMF")(0).Rows(0)("smfListName1") = "月額"
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Contains("月額", Text("ListItemSMF.xml"))
+        Assert.Contains("月額", Text("work/s/parts/eki_info0.txt"))
+        Assert.Contains("月額", Text("work/s/parts/favorite0.txt"))
+    End Sub
+
+    ' スマートフォンの詳細: 名前と項目を DetailItemSMF.xml と det_info の部品に書く（空の行は出さない）。
+    <Fact>
+    Public Sub SmartphoneDetailIsSaved()
+        Started()
+        InDesign(Sub(f)
+                     Tables(f, "DsDetailItemSMF")(2).Rows(0)("smfDetailName") = "月額"
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Contains("月額", Text("DetailItemSMF.xml"))
+        Assert.Contains("<tr><th>月額</th>", Text("work/s/parts/det_info2.txt"))
+        Assert.DoesNotContain("<th></th>", Text("work/s/parts/det_info2.txt"))
+        Assert.DoesNotContain("フリー1", Text("work/s/parts/det_info2.txt"))
+    End Sub
+
+    ' プレビュー: タブを替えるとその頁を作業用に書き出し（カスタムフッタ入り）、表示部がそれを読み込む。
+    <Fact>
+    Public Sub EveryTabWritesItsPreview()
+        Started()
+        Dim loaded As Boolean
+        InDesign(Sub(f)
+                     f.txtCustomFooter.Text = "<p>フッタ</p>"
+                     For i As Integer = 0 To f.tcSettings.TabCount - 1
+                         f.tcSettings.SelectedIndex = i
+                     Next
+                     Application.DoEvents()
+                     Threading.Thread.Sleep(300)
+                     Application.DoEvents()
+                     loaded = f.wbMain.Document IsNot Nothing
+                 End Sub)
+        For Each p As String In {"head", "ensen", "search", "list", "detail", "detgroup", "theme", "pc_list", "pc_detail"}
+            Assert.True(File.Exists(Dir & "dyn/work/p/" & p & ".html"), p)
+        Next
+        Assert.Contains("<p>フッタ</p>", Text("work/p/theme.html"))
+        Assert.Contains("<li class=""link_arrow"">", Text("work/s/smf_list.html"))
+        Assert.Contains("<table class=""values"">", Text("work/s/smf_det.html"))
+        Assert.True(loaded)
+    End Sub
+
+    ' 保存時まで戻す: 保存後の変更を捨てて保存した状態に戻る（見出しの表は増えない）。
+    <Fact>
+    Public Sub RevertGoesBackToTheLastSave()
+        Started()
+        Dim colour As String = "", rows As New List(Of Integer)
+        InDesign(Sub(f)
+                     f.ccMenuBack.txtColor.Text = "00CC00"
+                     Click(f, "btnSave_Click")
+                     f.ccMenuBack.txtColor.Text = "0000CC"
+                     Tables(f, "DsListHead")(0).Rows(0)(0) = "変更"
+                     Click(f, "btnReturn_Click")
+                     Click(f, "btnReturn_Click")
+                     colour = f.ccMenuBack.txtColor.Text
+                     rows.Add(Tables(f, "DsListHead")(0).Rows(0)(0).ToString.Length)
+                     For Each n As String In {"DsTitleAnother", "DsListTitleSMF", "DsDetailTitleSMF"}
+                         rows.Add(Tables(f, n)(0).Rows.Count)
+                     Next
+                 End Sub)
+        Assert.Equal("00CC00", colour)
+        Assert.Equal({2, 3, 3, 3}, rows)
+    End Sub
+
+    ' 初期化: dyn\orig の design.xml に戻し、沿線・駅 / 地域・地区を聞いて画面を開き直す。
+    <Fact>
+    Public Sub ResetRestoresTheOriginalDesignAndAsksTheAreas()
+        Started()
+        Dim seen = InDesign(Sub(f)
+                                f.ccMenuBack.txtColor.Text = "00CC00"
+                                Click(f, "btnSave_Click")
+                                Click(f, "btnReset_Click")
+                            End Sub, "Yes", "Yes", "OK", "地域・地区", "Yes", CType(Sub(s As Form) s.Close(), Action(Of Form)))
+        Assert.Contains("<backcolor>336699</backcolor>", Text("design.xml"))
+        Assert.Contains("<flag>1</flag>", Text("areas.xml"))
+        Assert.Equal("デザイン設定", seen.Last())
+        Assert.Equal(7, seen.Count)
+    End Sub
+
+    ' 配置と同期の設定は閉じるときに design_state.xml に残り、次に開くと戻る。
+    <Fact>
+    Public Sub LayoutAndSyncPreferencesAreKept()
+        Started()
+        Dim sync As Boolean
+        InDesign(Sub(f)
+                     f.chkSyncHead.Checked = True
+                     Click(f, "picOrientation_Click")
+                 End Sub)
+        InDesign(Sub(f) sync = f.chkSyncHead.Checked)
+        Dim xml As String = Text("design_state.xml")
+        Assert.Contains("<headsync>True</headsync>", xml)
+        Assert.True(sync)
+    End Sub
+
+End Class
