@@ -145,7 +145,7 @@ Public Class SettingsTests
         Assert.Equal(4L, Sql("SELECT COUNT(*) FROM Trait"))
     End Sub
 
-    ' 検索条件表示: 並べ替え、名前とコメント（名前は必須）、すべて表示、アイコンを SearchSet と画像に保存する。
+    ' 検索条件表示: 並べ替え、名前とコメント（名前は必須）、すべて表示、アイコンの設定と削除を SearchSet と画像に保存する。
     <Fact>
     Public Sub SearchSetsAreReorderedRenamedShownAndGetIcons()
         Started()
@@ -162,6 +162,10 @@ Public Class SettingsTests
                                   CallPrivate(f, "grdSearchSet_CellClick", f.grdSearchSet, New DataGridViewCellEventArgs(5, 0))
                                   icons.AddRange(Table(f.grdSearchSet).Rows.Cast(Of DataRow).Select(Function(r) TypeOf r("Icon") Is Drawing.Image))
                                   f.AllSave()
+                                  icons.Add(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
+                                  f.grdSearchSet.CurrentCell = f.grdSearchSet(2, 0)
+                                  Click(f, "tsmiDeleteIcon_Click")
+                                  f.AllSave()
                               End Sub,
                               CType(Sub(c As Form)
                                         Dim sc As frmSearchComment = DirectCast(c, frmSearchComment)
@@ -173,8 +177,8 @@ Public Class SettingsTests
         Assert.Equal("入力確認:検索条件名が空欄です。", seen(2))
         Assert.Equal("ペット歓迎,10万円以下", Sql("SELECT group_concat(SetName) FROM (SELECT SetName FROM SearchSet WHERE Syubetu = 0 ORDER BY SortNo)"))
         Assert.Equal(2L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE Syubetu = 0"))
-        Assert.Equal({False, True}, icons)
-        Assert.True(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
+        Assert.Equal({False, True, True}, icons)
+        Assert.False(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
     End Sub
 
     ' メール送受信: アドレス、テンプレート、署名を settings.xml に書く。保存は fullupload を作り、作業中の画像を公開用へ写す。
