@@ -4,16 +4,7 @@ Public Class DesignTests
 
     ' デザインを開き、steps をその画面で行ってから閉じる（steps の中で開くダイアログには answers を返す）。
     Private Function InDesign(ByVal steps As Action(Of frmDesign), ParamArray answers() As Object) As List(Of String)
-        Dim all As New List(Of Object) From {
-            CType(Sub(s As Form)
-                      steps(DirectCast(s, frmDesign))
-                      s.Close()
-                  End Sub, Action(Of Form))}
-        all.AddRange(answers)
-        Using m As New frmMain
-            Answering(Sub() Click(m, "frmMain_Shown"))
-            Return Answering(Sub() Click(m, "btnDesign_Click"), all.ToArray())
-        End Using
+        Return Opened("btnDesign_Click", steps, answers)
     End Function
 
     Private Shared Function Tables(ByVal f As frmDesign, ByVal name As String) As DataTableCollection

@@ -37,6 +37,32 @@ Public Module Harness
         End Using
     End Sub
 
+    ''' <summary>
+    ''' メイン画面のボタン（handler）で画面 T を開き、steps をその画面で行ってから閉じる（steps の中で開く
+    ''' ダイアログには answers を返す）。開いたフォームの題名を返す。
+    ''' </summary>
+    Public Function Opened(Of T As Form)(ByVal handler As String, ByVal steps As Action(Of T), ParamArray answers() As Object) As List(Of String)
+        Dim all As New List(Of Object) From {
+            CType(Sub(s As Form)
+                      steps(DirectCast(s, T))
+                      s.Close()
+                  End Sub, Action(Of Form))}
+        all.AddRange(answers)
+        Using m As New frmMain
+            Answering(Sub() Click(m, "frmMain_Shown"))
+            Return Answering(Sub() Click(m, handler), all.ToArray())
+        End Using
+    End Function
+
+    ''' <summary>初回起動を済ませ、サーバ設定を保存しておく。</summary>
+    Public Sub ServerReady()
+        Started()
+        Using m As New frmMain
+            Answering(Sub() Click(m, "frmMain_Shown"))
+            ServerSaved(m, "dynhp-pass")
+        End Using
+    End Sub
+
     ''' <summary>サイトのルートを空にし、サーバ設定に FTP 127.0.0.1（独自SSL）と password を保存する。</summary>
     Public Sub ServerSaved(ByVal f As frmMain, ByVal password As String)
         For Each d As String In Directory.GetDirectories(Site)

@@ -95,11 +95,7 @@ Public Class ServerTests
     ' dyn_srv.ini が無い起動は srv.xml と acr.xml から書く。
     <Fact>
     Public Sub StartWritesDynSrvIniFromTheOldSettings()
-        Started()
-        Using m As New frmMain
-            Answering(Sub() Click(m, "frmMain_Shown"))
-            ServerSaved(m, "dynhp-pass")
-        End Using
+        ServerReady()
         File.Delete(Dir & "dyn_srv.ini")
         Using m As New frmMain
             Assert.Empty(Answering(Sub() Click(m, "frmMain_Shown")))

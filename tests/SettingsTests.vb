@@ -4,16 +4,7 @@ Public Class SettingsTests
 
     ' 各種設定を開き、steps をその画面で行ってから閉じる（steps の中で開くダイアログには answers を返す）。
     Private Function InSettings(ByVal steps As Action(Of frmSettings), ParamArray answers() As Object) As List(Of String)
-        Dim all As New List(Of Object) From {
-            CType(Sub(s As Form)
-                      steps(DirectCast(s, frmSettings))
-                      s.Close()
-                  End Sub, Action(Of Form))}
-        all.AddRange(answers)
-        Using m As New frmMain
-            Answering(Sub() Click(m, "frmMain_Shown"))
-            Return Answering(Sub() Click(m, "btnSettings_Click"), all.ToArray())
-        End Using
+        Return Opened("btnSettings_Click", steps, answers)
     End Function
 
     ' お勧め物件の「検索」と検索条件表示の「検索条件編集」はホストの検索画面を開き、そこで選んだ
@@ -49,15 +40,6 @@ Public Class SettingsTests
             f.TabControl.SelectedIndex = i
             Application.DoEvents()
         Next
-    End Sub
-
-    ' サーバ設定を保存しておく（各種リンクとアカウント制限は dyn_srv.ini にも書く）。
-    Private Shared Sub ServerReady()
-        Started()
-        Using m As New frmMain
-            Answering(Sub() Click(m, "frmMain_Shown"))
-            ServerSaved(m, "dynhp-pass")
-        End Using
     End Sub
 
     ' 駅/地区表示: 駅の表示の印を保存し、静的ページと同期しないときは動的表示だけを変え、その設定を stations.xml に書く。
