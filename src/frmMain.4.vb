@@ -1454,7 +1454,8 @@ Partial Public Class frmMain
                     If msg1 = MsgBoxResult.Yes Then
 
                         ' This opens the local export folder in the shell.
-                        System.Diagnostics.Process.Start(gPath + gExpDir)
+                        ' Mono の Process.Start はフォルダをファイルマネージャに渡さない（.NET は渡す）ため、Mono ではデスクトップの xdg-open に渡す。
+                        If Type.GetType("Mono.Runtime") Is Nothing Then System.Diagnostics.Process.Start(gPath + gExpDir) Else System.Diagnostics.Process.Start("xdg-open", """" & (gPath + gExpDir).Replace("\", "/") & """")
 
                     End If
 

@@ -413,7 +413,8 @@ Public Class frmServer
         'Mivivioマイデスクへのリンク先
         Me.LinkLabel1.LinkVisited = True
         ' Opens the hosting portal in the default browser.
-        System.Diagnostics.Process.Start("https://mydesk.mivivio.ne.jp/mydesk/")
+        ' Mono の Process.Start は URL を既定のブラウザに渡さない（.NET は渡す）ため、Mono ではデスクトップの xdg-open に渡す。
+        If Type.GetType("Mono.Runtime") Is Nothing Then System.Diagnostics.Process.Start("https://mydesk.mivivio.ne.jp/mydesk/") Else System.Diagnostics.Process.Start("xdg-open", "https://mydesk.mivivio.ne.jp/mydesk/")
     End Sub
 
     Private Function InputCheck() As Boolean

@@ -142,7 +142,7 @@ Public Module Harness
     ''' <summary>
     ''' action の間に開くモーダルなフォームへ、順に answers を返す。答えはボタンの文字（"Yes"、"OK"、
     ''' "地域・地区" など）か、フォームを受け取る処理（その中でさらにダイアログを開いてよい）。
-    ''' 答えが尽きた後のダイアログは OK か No で閉じる。開いたフォームの題名を返す。
+    ''' 答えが尽きた後のダイアログは OK か No で閉じる。エラーの表示があれば失敗にする。開いたフォームの題名を返す。
     ''' </summary>
     Public Function Answering(ByVal action As Action, ParamArray answers() As Object) As List(Of String)
         Dim seen As New List(Of String)
@@ -157,6 +157,8 @@ Public Module Harness
                                    ' MsgBox（Mono の MessageBoxForm）は題名と本文を記録する
                                    Dim msg As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                    seen.Add(f.Text & If(msg Is Nothing, "", ":" & CStr(msg.GetValue(f))))
+                                   ' エラーの表示（題名か本文にエラー）はテストの失敗にする（答えは返して先へ進める）
+                                   If seen.Last().Contains("エラー") AndAlso failure Is Nothing Then failure = New Exception("エラーが表示された: " & seen.Last())
                                    Dim a As Object = If(queue.Count > 0, queue.Dequeue(), Nothing)
                                    ' 答えはこの Tick を抜けてから返す（答えがまたダイアログを開くことがある）
                                    f.BeginInvoke(Sub()

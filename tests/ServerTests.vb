@@ -68,6 +68,19 @@ Public Class ServerTests
                       "https://127.0.0.1/secure/admin_page/login.php", "https://127.0.0.1/secure/c/t/login.php"}, shown.Skip(4))
     End Sub
 
+    ' サーバ設定の左下のリンクはホスティングのページをデスクトップの開き手に渡し、画面は開いたまま。
+    <Fact>
+    Public Sub PortalLinkLeavesTheServerWindowOpen()
+        Started()
+        Dim open As Boolean
+        Opened(Of frmServer)("btnServer_Click", Sub(sv)
+                                                    CallPrivate(sv, "LinkLabel1_LinkClicked", sv.LinkLabel1, New LinkLabelLinkClickedEventArgs(sv.LinkLabel1.Links(0)))
+                                                    Application.DoEvents()
+                                                    open = sv.Visible AndAlso sv.LinkLabel1.LinkVisited
+                                                End Sub)
+        Assert.True(open)
+    End Sub
+
     ' 圧縮設定はツールを -s で呼んで戻り、アップロードの画像はツールと zipup_dyn があればツールで送る（IFL があれば一枚ずつの FTP はしない）。
     <Fact>
     Public Sub ZipToolSettingsReturnAndTheUploadUsesTheTool()

@@ -60,7 +60,7 @@ Public Class UploadTests
     End Sub
 
     ' ローカルに出力する: dyn_export に書き出し、サイトへ写す前は更新ページが NG（未完了の知らせ）、
-    ' 写した後は OK で lastupload を書く。
+    ' 写した後は OK で lastupload を書く。出力フォルダを開いても（はい）先へ進む。
     <Fact>
     Public Sub LocalExportThenTheWebDatabaseStepAnswersByTheSentData()
         Started()
@@ -75,7 +75,9 @@ Public Class UploadTests
                 Assert.True(Directory.Exists(Dir & "dyn_export/" & d), d)
             Next
             My.Computer.FileSystem.CopyDirectory(Dir & "dyn_export", Site, True)
-            seen = Upload(f, "No", "OK", "Yes", PageLoaded())
+            ' 出力フォルダを開く（はい）と、デスクトップに開かせて外部ツールの待機へ進む
+            seen = Upload(f, "Yes", "OK", "Yes", PageLoaded())
+            Assert.Equal("アップロード待機", seen(1).Split(":"c)(0))
             Assert.Equal("Webデータベース更新:Webデータベースの更新が完了しました。", seen.Last())
         End Using
         Assert.True(File.Exists(Dir & "dyn/date/lastupload"))
