@@ -118,7 +118,8 @@ Partial Public Class frmSettings
                             syubetu = 2
                     End Select
 
-                    Dim drv As DataRowView = DirectCast(Me.grdCategory.CurrentRow.DataBoundItem, DataRowView)
+                    ' Mono は結び直す間や行の無い種別で、現在の行を外したまま SelectionChanged を起こす（.NET は現在の行を置く）ため、そのときは結び付いた行が無いものとして扱う。
+                    Dim drv As DataRowView = If(Me.grdCategory.CurrentRow Is Nothing, Nothing, DirectCast(Me.grdCategory.CurrentRow.DataBoundItem, DataRowView))
                     Dim dt As DataTable = DirectCast(Me.grdCategory.DataSource, DataTable)
 
                     ' Cleared first so the grid stays empty when the current row has no bound

@@ -718,7 +718,8 @@ Partial Public Class frmSettings
                         intMode = 2
                     End If
 
-                    Dim drDrv As DataRowView = CType(grdTypeCategory.CurrentRow.DataBoundItem, DataRowView)
+                    ' Mono は結び直す間や行の無い種別で、現在の行を外したまま SelectionChanged を起こす（.NET は現在の行を置く）ため、そのときは結び付いた行が無いものとして扱う。
+                    Dim drDrv As DataRowView = If(grdTypeCategory.CurrentRow Is Nothing, Nothing, CType(grdTypeCategory.CurrentRow.DataBoundItem, DataRowView))
                     Dim dtCDrv As DataTable = CType(grdTypeCategory.DataSource, DataTable)
 
                     '種別データ表示
