@@ -62,9 +62,10 @@ Public Class ColorControl
         'ユーザー色読み込みがEmptyでない場合
         If (Not strRead = "") Then
             ' The file holds comma-separated integers exactly as the dialog's CustomColors returns
-            ' them. Each field goes through CInt, and the array has 20 slots (indices 0 to 19).
+            ' them. Each field goes through CInt, and the array has one slot per field.
             strTemp = Split(strRead, ",")
-            ReDim intCustomColors(19)
+            ' Mono の ColorDialog は渡した配列を丸ごと 16 色の枠へ写し、大きいと例外になる（.NET は先頭の 16 色を取る）ため、値の数だけにする。
+            ReDim intCustomColors(strTemp.Length - 1)
 
             intDim = 0
             For Each strDim In strTemp

@@ -110,6 +110,10 @@ Public Class dgvDropDownCells
                           AddressOf CatchKeyDown
         End If
     End Sub
+    ' Mono はリストをデータソースから取るエディタでセルの値を選ばず、前の選択を残す（.NET はセルの値を選ぶ）ため、セルの値を選ぶ。
+    Private Sub grdItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles _dgvItem.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then CType(e.Control, ComboBox).SelectedItem = TryCast(sender, DataGridView).CurrentCell.Value
+    End Sub
     Private Sub grdItem_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles _dgvItem.CellValidating
         Dim dgv As DataGridView = TryCast(sender, DataGridView)
         Dim oldValue As String = ""
@@ -246,6 +250,10 @@ Public Class dgvDropDownSingleCells
             RemoveHandler TryCast(sender, DataGridViewComboBoxEditingControl).EditingControlDataGridView.PreviewKeyDown, _
                           AddressOf CatchKeyDown
         End If
+    End Sub
+    ' Mono はリストをデータソースから取るエディタでセルの値を選ばず、前の選択を残す（.NET はセルの値を選ぶ）ため、セルの値を選ぶ。
+    Private Sub grdItem_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles _dgvItem.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then CType(e.Control, ComboBox).SelectedItem = TryCast(sender, DataGridView).CurrentCell.Value
     End Sub
     Private Sub grdItem_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles _dgvItem.CellValidating
         Dim dgv As DataGridView = TryCast(sender, DataGridView)

@@ -347,6 +347,11 @@ Partial Public Class frmDesign
             End Select
 
 
+            ' Mono は結び付けた表を空にしても表の現在のセルを残し、結び直すときに無い行を離れようとして失敗する（.NET は外す）ため、先に外す。
+            For Each grd As DataGridView In {grdListHead, grdListItem, grdDetailHead, grdDetailItem, grdDetailBottom, grdListItemSMF, grdDetailItemSMF}
+                grd.CurrentCell = Nothing
+            Next
+
             '一旦存在するデータセットを初期化
             If Me.DsListHead Is Nothing = False Then
                 Me.DsListHead.Clear()

@@ -317,6 +317,8 @@ Partial Public Class frmDesign
         Try
             ' Only row 3, the alignment row, gets the alignment list. Columns 0 through loopend
             ' are covered, inclusive.
+            ' Mono は表の窓を初めて作るときに行を作り直し、セルごとのリストが列のリストに戻る（.NET は作り直さない）ため、先に窓を作っておく。
+            dgv.Handle.ToString()
             For i As Integer = 0 To loopend
                 CType(dgv.Item(i, 3), DataGridViewComboBoxCell).DataSource = Nothing
                 CType(dgv.Item(i, 3), DataGridViewComboBoxCell).DataSource = arrAlign

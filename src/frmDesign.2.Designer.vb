@@ -637,7 +637,8 @@ Partial Class frmDesign
         Me.nmcThemeFont.Name = "nmcThemeFont"
         Me.nmcThemeFont.Size = New System.Drawing.Size(36, 20)
         Me.nmcThemeFont.TabIndex = 11
-        Me.nmcThemeFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        ' Mono の UpDownBase は右寄せの数字を描かない（.NET は描く）ため、左寄せにする。
+        Me.nmcThemeFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.nmcThemeFont.Value = New Decimal(New Integer() {14, 0, 0, 0})
         '
         'Label53

@@ -861,6 +861,8 @@ Partial Class frmDesign
         Me.lblSaveEnd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblSaveEnd.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblSaveEnd.ForeColor = System.Drawing.Color.LightCyan
+        ' Mono の TextRenderer は枠付きの自動サイズのラベルを枠の分だけ低く作り、入らない行を描かない（.NET は枠の分も取る）ため、GDI+ で描かせる。
+        Me.lblSaveEnd.UseCompatibleTextRendering = True
         Me.lblSaveEnd.Location = New System.Drawing.Point(337, 273)
         Me.lblSaveEnd.Name = "lblSaveEnd"
         Me.lblSaveEnd.Size = New System.Drawing.Size(106, 21)

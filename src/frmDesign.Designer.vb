@@ -672,7 +672,8 @@ Partial Class frmDesign
         Me.nmcAllFont.Name = "nmcAllFont"
         Me.nmcAllFont.Size = New System.Drawing.Size(36, 20)
         Me.nmcAllFont.TabIndex = 8
-        Me.nmcAllFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        ' Mono の UpDownBase は右寄せの数字を描かない（.NET は描く）ため、左寄せにする。
+        Me.nmcAllFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.nmcAllFont.Value = New Decimal(New Integer() {13, 0, 0, 0})
         '
         'Label8
@@ -920,7 +921,8 @@ Partial Class frmDesign
         Me.nmcEnsenFont.Name = "nmcEnsenFont"
         Me.nmcEnsenFont.Size = New System.Drawing.Size(36, 20)
         Me.nmcEnsenFont.TabIndex = 8
-        Me.nmcEnsenFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        ' Mono の UpDownBase は右寄せの数字を描かない（.NET は描く）ため、左寄せにする。
+        Me.nmcEnsenFont.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
         Me.nmcEnsenFont.Value = New Decimal(New Integer() {14, 0, 0, 0})
         '
         'Label12

@@ -373,6 +373,8 @@ Partial Class frmServer
         Me.lblSaveEnd.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblSaveEnd.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblSaveEnd.ForeColor = System.Drawing.Color.LightCyan
+        ' Mono の TextRenderer は枠付きの自動サイズのラベルを枠の分だけ低く作り、入らない行を描かない（.NET は枠の分も取る）ため、GDI+ で描かせる。
+        Me.lblSaveEnd.UseCompatibleTextRendering = True
         Me.lblSaveEnd.Location = New System.Drawing.Point(123, 195)
         Me.lblSaveEnd.Name = "lblSaveEnd"
         Me.lblSaveEnd.Size = New System.Drawing.Size(106, 21)
@@ -388,6 +390,8 @@ Partial Class frmServer
         Me.lblInputCheck.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblInputCheck.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblInputCheck.ForeColor = System.Drawing.Color.LightCyan
+        ' Mono の TextRenderer は枠付きの自動サイズのラベルを枠の分だけ低く作り、入らない行を描かない（.NET は枠の分も取る）ため、GDI+ で描かせる。
+        Me.lblInputCheck.UseCompatibleTextRendering = True
         Me.lblInputCheck.Location = New System.Drawing.Point(33, 195)
         Me.lblInputCheck.Name = "lblInputCheck"
         Me.lblInputCheck.Size = New System.Drawing.Size(289, 21)

@@ -103,6 +103,8 @@ Partial Class frmURL
         Me.lblInputCheck.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblInputCheck.Font = New System.Drawing.Font("MS UI Gothic", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.lblInputCheck.ForeColor = System.Drawing.Color.LightCyan
+        ' Mono の TextRenderer は枠付きの自動サイズのラベルを枠の分だけ低く作り、入らない行を描かない（.NET は枠の分も取る）ため、GDI+ で描かせる。
+        Me.lblInputCheck.UseCompatibleTextRendering = True
         Me.lblInputCheck.Location = New System.Drawing.Point(235, 156)
         Me.lblInputCheck.Name = "lblInputCheck"
         Me.lblInputCheck.Size = New System.Drawing.Size(211, 21)

@@ -22,7 +22,7 @@ Public Class DesignTests
         Return Dir & "icon.png"
     End Function
 
-    ' 色、フォント、文言、表示の有無を design.xml と css に、色の設定画面の作成色を color.txt に書き、開き直すと戻る。
+    ' 色、フォント、文言、表示の有無を design.xml と css に、色の設定画面の作成色を color.txt に書き（二つ目の色の画面はそれを読む）、開き直すと戻る。
     <Fact>
     Public Sub ColoursFontsTextsAndFlagsAreSaved()
         Started()
@@ -34,8 +34,11 @@ Public Class DesignTests
                      f.chkMap.Checked = False
                      f.txtCustomFooter.Text = "<p>フッタ</p>"
                      Click(f.ccMenuFont, "picColor_Click")
+                     ' 二つ目の色は color.txt の作成色を読んで開く（テストの答えは一つの画面に一度なので別の色の画面で）
+                     f.ccMenuBack.ColorDialog = New ColorDialog
+                     Click(f.ccMenuBack, "picColor_Click")
                      Click(f, "btnSave_Click")
-                 End Sub, "OK")
+                 End Sub, "OK", "OK")
         InDesign(Sub(f) reopened = f.ccMenuBack.txtColor.Text)
         Dim xml As String = Text("design.xml")
         Assert.Contains("<backcolor>CC0000</backcolor>", xml)
@@ -104,6 +107,59 @@ Public Class DesignTests
         Assert.Contains("写真", Text("ListHead.xml"))
         Assert.Contains("<th class=""col11"">写真", Text("work/p/parts/eki_info_head1.txt"))
         Assert.Contains("<br>[[ %物件名% ]]", Text("work/p/parts/eki_info0.txt"))
+    End Sub
+
+    ' 表を載せたタブを表示する（Mono は表の窓をここで作る）。
+    Private Shared Sub Shown(ByVal g As Control)
+        Dim p As Control = g
+        Do Until TypeOf p Is TabPage
+            p = p.Parent
+        Loop
+        DirectCast(p.Parent, TabControl).SelectedTab = DirectCast(p, TabPage)
+        Application.DoEvents()
+    End Sub
+
+    ' 表の編集の部品で選ぶ（セルに入り、編集を始め、選び、別のセルへ移る）。
+    Private Shared Sub Pick(ByVal g As DataGridView, ByVal col As Integer, ByVal row As Integer, ByVal item As String)
+        g.CurrentCell = g(col, row)
+        g.BeginEdit(True)
+        If item IsNot Nothing Then DirectCast(g.EditingControl, ComboBox).SelectedItem = item
+        g.CurrentCell = g(0, 1)
+    End Sub
+
+    ' 一覧の項目の表: 文字位置の行は自分の選択肢を出し、開いて離れただけの項目はセルの値のまま部品に書く。
+    <Fact>
+    Public Sub ItemGridEditorsOfferTheCellsOwnChoices()
+        Started()
+        Dim choices As New List(Of String)
+        InDesign(Sub(f)
+                     Shown(f.grdListItem)
+                     f.grdListItem.CurrentCell = f.grdListItem(1, 3)
+                     f.grdListItem.BeginEdit(True)
+                     choices.AddRange(DirectCast(f.grdListItem.EditingControl, ComboBox).Items.Cast(Of Object).Select(Function(o) o.ToString))
+                     Pick(f.grdListItem, 1, 3, "中央")
+                     Pick(f.grdListItem, 2, 0, Nothing)
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Equal({"左寄せ", "中央"}, choices)
+        Assert.Contains("<td class=""td_center"">[[ %駅名% ]]<br>[[ %住所1% ]]</td>" & vbCrLf & "<td class=""td_center"">[[ %徒歩% ]]<br>", Text("work/p/parts/eki_info0.txt").Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+    End Sub
+
+    ' 保存時まで戻す: 事業用の項目を編集の部品で変えた後、二度戻してから保存しても、保存した状態のまま。
+    <Fact>
+    Public Sub RevertTwiceAfterItemEditsThenSave()
+        Started()
+        InDesign(Sub(f)
+                     Shown(f.grdListItem)
+                     f.rdbItemSyubetu2.Checked = True
+                     Pick(f.grdListItem, 2, 0, "距離")
+                     Pick(f.grdListItem, 3, 0, "物件番号")
+                     Click(f, "btnReturn_Click")
+                     Click(f, "btnReturn_Click")
+                     Click(f, "btnSave_Click")
+                 End Sub)
+        Assert.Contains("[[ %徒歩% ]]<br>", Text("work/p/parts/eki_info1.txt"))
+        Assert.Contains("[[ %賃料% ]]", Text("work/p/parts/eki_info1.txt"))
     End Sub
 
     ' PC の詳細: 上部の見出しと項目、下部の表、別見出しを xml と detail_top・detail_bottom の部品に書く。
