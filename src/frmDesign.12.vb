@@ -367,7 +367,8 @@ Partial Public Class frmDesign
             ' message. The pattern rejects anything but ASCII digits, so full-width digits, spaces
             ' and a minus sign all fail. CancelEdit restores the previous value, and e.Cancel
             ' keeps the focus on the cell.
-            If e.RowIndex = 3 AndAlso dgv.IsCurrentCellDirty Then
+            ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+            If e.RowIndex = 3 AndAlso dgv.IsCurrentCellInEditMode Then
                 If e.FormattedValue.ToString = "" Then
                     MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")
                     dgv.CancelEdit()

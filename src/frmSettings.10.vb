@@ -108,12 +108,13 @@ Partial Public Class frmSettings
     ''' <summary>項目グリッド行データ変更終了処理</summary>
     ''' <param name="sender">イベント発行元オブジェクト情報</param>
     ''' <param name="e">イベント内容</param>
-    Private Sub grdType_CurrentCellDirtyStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grdType.CurrentCellDirtyStateChanged
+    ' Mono はチェックのクリックで CurrentCellDirtyStateChanged も IsCurrentCellDirty も起こさず、後で編集を終えると同じ値でも CellValueChanged を起こす（.NET はどちらもしない）ため、CellContentClick でも編集中なら確定して編集を終える。
+    Private Sub grdType_CurrentCellDirtyStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grdType.CurrentCellDirtyStateChanged, grdType.CellContentClick
         ' Commits a checkbox click at once, so CellValueChanged fires on the click rather than
         ' when the cell is left.
         If grdType.Columns(grdType.CurrentCellAddress.X).Name = "clmTypeCheck" Then
-            If grdType.IsCurrentCellDirty Then
-                grdType.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            If grdType.IsCurrentCellInEditMode Then
+                grdType.EndEdit()
             End If
         End If
     End Sub
@@ -124,7 +125,8 @@ Partial Public Class frmSettings
     Private Sub grdKind_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdKind.CellValidating
 
         ' The empty new-row placeholder is skipped, and a cell is checked only when it was edited.
-        If e.RowIndex <> grdKind.NewRowIndex AndAlso grdKind.IsCurrentCellDirty Then
+        ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+        If e.RowIndex <> grdKind.NewRowIndex AndAlso grdKind.IsCurrentCellInEditMode Then
 
             If e.FormattedValue.ToString = "" Then
                 MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")

@@ -57,11 +57,14 @@ Partial Public Class frmSettings
   End Sub
 
   ' Mono は結び付けた後に列の DataPropertyName を変えても列を結び直さない（.NET は結び直す）ため、結び直させる。
+  ' BindingContext を替えると Mono は古い方の変更の通知を外さず、行が重なるため、DataSource を付け直す。
   Private Sub grd_ColumnDataPropertyNameChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) _
       Handles grdBukken.ColumnDataPropertyNameChanged, grdCategory.ColumnDataPropertyNameChanged, grdCondValue.ColumnDataPropertyNameChanged, grdFixedKey.ColumnDataPropertyNameChanged, grdKind.ColumnDataPropertyNameChanged, _
       grdLine.ColumnDataPropertyNameChanged, grdRecommend.ColumnDataPropertyNameChanged, grdSearchSet.ColumnDataPropertyNameChanged, grdStation.ColumnDataPropertyNameChanged, grdTokusyoku.ColumnDataPropertyNameChanged, _
       grdTrait.ColumnDataPropertyNameChanged, grdType.ColumnDataPropertyNameChanged, grdTypeCategory.ColumnDataPropertyNameChanged
-    DirectCast(sender, DataGridView).BindingContext = New BindingContext
+    Dim grd As DataGridView = DirectCast(sender, DataGridView), ds As Object = grd.DataSource
+    grd.DataSource = Nothing
+    grd.DataSource = ds
   End Sub
 
   ' Mono は画像の列の DBNull（アイコンの無い検索条件セット）を描くと例外になる（.NET は空で描く）ため、空にして描かせる。
@@ -679,7 +682,8 @@ Partial Public Class frmSettings
 
     ' Only existing rows that the user edited are checked. CancelEdit restores the previous value
     ' before the cell is held.
-    If e.RowIndex <> grdStation.NewRowIndex AndAlso grdStation.IsCurrentCellDirty AndAlso e.FormattedValue.ToString = "" Then
+    ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+    If e.RowIndex <> grdStation.NewRowIndex AndAlso grdStation.IsCurrentCellInEditMode AndAlso e.FormattedValue.ToString = "" Then
       MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")
       grdStation.CancelEdit()
       e.Cancel = True

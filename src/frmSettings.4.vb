@@ -222,7 +222,8 @@ Partial Public Class frmSettings
     Private Sub grdCondValue_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdCondValue.CellValidating
 
         If e.RowIndex <> Me.grdCondValue.NewRowIndex Then
-            If Me.grdCondValue.IsCurrentCellDirty Then
+            ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+            If Me.grdCondValue.IsCurrentCellInEditMode Then
 
                 If e.FormattedValue.ToString() = "" Then
                     MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")

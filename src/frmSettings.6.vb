@@ -77,7 +77,8 @@ Partial Public Class frmSettings
     Private Sub grdCategory_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdCategory.CellValidating
         ' The new-row placeholder and unchanged cells are not checked.
         If e.RowIndex <> Me.grdCategory.NewRowIndex Then
-            If Me.grdCategory.IsCurrentCellDirty Then
+            ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+            If Me.grdCategory.IsCurrentCellInEditMode Then
                 '設定できない記号の入力を阻止する
                 If e.FormattedValue.ToString = "" Then
                     MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")
@@ -201,13 +202,14 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
-    Private Sub grdTokusyoku_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdTokusyoku.CurrentCellDirtyStateChanged
+    ' Mono はチェックのクリックで CurrentCellDirtyStateChanged も IsCurrentCellDirty も起こさず、後で編集を終えると同じ値でも CellValueChanged を起こす（.NET はどちらもしない）ため、CellContentClick でも編集中なら確定して編集を終える。
+    Private Sub grdTokusyoku_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdTokusyoku.CurrentCellDirtyStateChanged, grdTokusyoku.CellContentClick
         'チェックボックスは一度変えたら即座に変える
         If Me.grdTokusyoku.Columns(Me.grdTokusyoku.CurrentCellAddress.X).Name = "clmTokuCheck" Then
-            If Me.grdTokusyoku.IsCurrentCellDirty Then
+            If Me.grdTokusyoku.IsCurrentCellInEditMode Then
                 ' A check box otherwise commits only when the cell loses focus. Committing on the
                 ' first change makes CellValueChanged fire once per click.
-                Me.grdTokusyoku.CommitEdit(DataGridViewDataErrorContexts.Commit)
+                Me.grdTokusyoku.EndEdit()
             End If
         End If
     End Sub
@@ -217,7 +219,8 @@ Partial Public Class frmSettings
     ''' </summary>
     Private Sub grdTrait_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdTrait.CellValidating
         If e.RowIndex <> Me.grdTrait.NewRowIndex Then
-            If Me.grdTrait.IsCurrentCellDirty Then
+            ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+            If Me.grdTrait.IsCurrentCellInEditMode Then
                 '設定できない記号の入力を阻止する
                 If e.FormattedValue.ToString = "" Then
                     MsgBox("空文字は設定できません。", MsgBoxStyle.Exclamation, "入力制限")

@@ -275,8 +275,10 @@ Partial Public Class frmSettings
                 ' The DefaultView index i must match the grid row index, which holds while the
                 ' grid is sorted through that view. The grid column index of clmSortNo is also
                 ' used as the table column index, so the two column orders must agree.
-                grdSearchSet.CurrentRow.Cells("clmSortNo").Value = dv(i - 1).Item(grdSearchSet.Columns("clmSortNo").Index)
-                dv(i - 1).Item(grdSearchSet.Columns("clmSortNo").Index) = idd
+                ' Mono はセルに入れた値を現在のセルが動くときに確定し、並べ替えで作り直した表の古いセルで失敗する（.NET は行の順を保つ）ため、二つの行へ直接入れる。
+                Dim rowThis As DataRow = dv(i).Row, rowOther As DataRow = dv(i - 1).Row
+                rowThis(grdSearchSet.Columns("clmSortNo").Index) = rowOther(grdSearchSet.Columns("clmSortNo").Index)
+                rowOther(grdSearchSet.Columns("clmSortNo").Index) = idd
 
                 GridSort()
                 ' The selection is moved to follow the row, so repeated clicks keep moving the
@@ -305,8 +307,9 @@ Partial Public Class frmSettings
 
                 ' The mirror of btnUP: SortNo is swapped with the row below, under the same index
                 ' assumptions.
-                grdSearchSet.CurrentRow.Cells("clmSortNo").Value = dv(i + 1).Item(grdSearchSet.Columns("clmSortNo").Index)
-                dv(i + 1).Item(grdSearchSet.Columns("clmSortNo").Index) = idd
+                Dim rowThis As DataRow = dv(i).Row, rowOther As DataRow = dv(i + 1).Row
+                rowThis(grdSearchSet.Columns("clmSortNo").Index) = rowOther(grdSearchSet.Columns("clmSortNo").Index)
+                rowOther(grdSearchSet.Columns("clmSortNo").Index) = idd
 
                 GridSort()
                 grdSearchSet.CurrentCell = grdSearchSet.Rows(i + 1).Cells(c)
@@ -672,7 +675,8 @@ Partial Public Class frmSettings
         If e.RowIndex <> grdTypeCategory.NewRowIndex Then
 
             ' Only cells the user changed are checked.
-            If grdTypeCategory.IsCurrentCellDirty Then
+            ' Mono は IsCurrentCellDirty を立てない（.NET は入力で立てる）ため、編集中かで見る（Mono の CellValidating は編集を確定するときだけ起きる）。
+            If grdTypeCategory.IsCurrentCellInEditMode Then
 
                 '空文字はエラーに
                 If e.FormattedValue.ToString = "" Then

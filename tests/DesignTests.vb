@@ -67,9 +67,9 @@ Public Class DesignTests
                                 f.ccMenuBack.txtColor.Text = "FA"
                                 CallPrivate(f.ccMenuBack, "txtColor_LostFocus", f.ccMenuBack.txtColor, EventArgs.Empty)
                                 padded = f.ccMenuBack.txtColor.Text
-                                refusals.Add(Refused(f, f.grdListHead, "grdHead_CellValidating", "9O", 3))
-                                refusals.Add(Refused(f, f.grdDetailHead, "grdHead_CellValidating", "", 3))
-                                refusals.Add(Refused(f, f.grdListHead, "grdHead_CellValidating", "120", 3))
+                                refusals.Add(Refused(f.grdListHead, "9O", 3))
+                                refusals.Add(Refused(f.grdDetailHead, "", 3))
+                                refusals.Add(Refused(f.grdListHead, "120", 3))
                             End Sub)
         Assert.Equal({True, False, False}, handled)
         Assert.Equal("FA0000", padded)

@@ -96,18 +96,15 @@ Public Module Harness
     End Function
 
     ''' <summary>
-    ''' 表の row 行のセルに text を入れた（変更あり）として入力検査のハンドラを呼び、取り消されたかを返す。
-    ''' Mono は IsCurrentCellDirty を立てないので、.NET が立てるのと同じく内部の印を立てて呼ぶ。
+    ''' 利用者と同じく、表の row 行の現在の列のセルで編集を始めて text を打ち込み、確定させる。断られたか（確定できなかったか）を返す。
     ''' </summary>
-    Public Function Refused(ByVal form As Object, ByVal grd As DataGridView, ByVal handler As String, ByVal text As String, Optional ByVal row As Integer = 0) As Boolean
-        Dim dirty As FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
+    Public Function Refused(ByVal grd As DataGridView, ByVal text As String, Optional ByVal row As Integer = 0) As Boolean
         grd.CurrentCell = grd(grd.CurrentCell.ColumnIndex, row)
-        Dim e As DataGridViewCellValidatingEventArgs = DirectCast(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs),
-            BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Object() {grd.CurrentCell.ColumnIndex, row, text}, Nothing), DataGridViewCellValidatingEventArgs)
-        dirty.SetValue(grd, True)
-        CallPrivate(form, handler, grd, e)
-        dirty.SetValue(grd, False)
-        Return e.Cancel
+        grd.BeginEdit(True)
+        grd.EditingControl.Text = text
+        Dim refusedIt As Boolean = Not grd.EndEdit()
+        grd.CancelEdit()
+        Return refusedIt
     End Function
 
     ''' <summary>Private なフィールド（DataSet など）を名前で読む。</summary>
@@ -158,7 +155,7 @@ Public Module Harness
                                    Dim msg As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                    seen.Add(f.Text & If(msg Is Nothing, "", ":" & CStr(msg.GetValue(f))))
                                    ' エラーの表示（題名か本文にエラー）はテストの失敗にする（答えは返して先へ進める）
-                                   If seen.Last().Contains("エラー") AndAlso failure Is Nothing Then failure = New Exception("エラーが表示された: " & seen.Last())
+                                   If seen.Last().Contains("エラー") AndAlso failure Is Nothing Then failure = New Exception("エラーが表示された: " & seen.Last() & " " & File.ReadAllText(Dir & "DynamicHP.log", Text.Encoding.GetEncoding("shift_jis")).Split(ChrW(13))(0))
                                    Dim a As Object = If(queue.Count > 0, queue.Dequeue(), Nothing)
                                    ' 答えはこの Tick を抜けてから返す（答えがまたダイアログを開くことがある）
                                    f.BeginInvoke(Sub()

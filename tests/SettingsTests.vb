@@ -80,22 +80,22 @@ Public Class SettingsTests
         Assert.Equal(4, reopened)
     End Sub
 
-    ' 表の入力検査: 値の一覧は半角数字だけ、カテゴリ名は空と記号 " ' ~ ^ | ; を断る。
+    ' 表の入力検査（打ち込んで確定する）: 値の一覧は数字だけ（数字にならない文字は Mono の表自身が黙って断る）、カテゴリ名は空と記号 " ' ~ ^ | ; をメッセージで断る。
     <Fact>
     Public Sub GridInputRulesRefuseNonNumbersEmptyNamesAndSymbols()
         Started()
         Dim refusals As New List(Of Boolean)
         Dim seen = InSettings(Sub(f)
-                                  refusals.Add(Refused(f, f.grdCondValue, "grdCondValue_CellValidating", "7万"))
-                                  refusals.Add(Refused(f, f.grdCondValue, "grdCondValue_CellValidating", "75000.5"))
-                                  refusals.Add(Refused(f, f.grdCategory, "grdCategory_CellValidating", ""))
-                                  refusals.Add(Refused(f, f.grdCategory, "grdCategory_CellValidating", "設備|2"))
-                                  refusals.Add(Refused(f, f.grdTypeCategory, "grdTypeCategory_CellValidating", "集合'住宅"))
-                                  refusals.Add(Refused(f, f.grdTypeCategory, "grdTypeCategory_CellValidating", "共同住宅"))
+                                  refusals.Add(Refused(f.grdCondValue, "7万"))
+                                  refusals.Add(Refused(f.grdCondValue, "75000.5"))
+                                  refusals.Add(Refused(f.grdCategory, ""))
+                                  refusals.Add(Refused(f.grdCategory, "設備|2"))
+                                  refusals.Add(Refused(f.grdTypeCategory, "集合'住宅"))
+                                  refusals.Add(Refused(f.grdTypeCategory, "共同住宅"))
                               End Sub)
         Assert.Equal({True, False, True, True, True, False}, refusals)
-        Assert.Equal({"入力制限:半角数字以外は設定できません。", "入力制限:空文字は設定できません。"}, seen.Skip(1).Take(2))
-        Assert.Equal(5, seen.Count)
+        Assert.Equal({"入力制限:空文字は設定できません。", "入力制限:設定できない記号が入力されています。"}, seen.Skip(1).Take(2).Select(Function(m) m.Split(ChrW(13), ChrW(10))(0)))
+        Assert.Equal(4, seen.Count)
     End Sub
 
     ' タイプ表示: ランクをカテゴリから外し、カテゴリ名を変えると CategoryType と Kind を書き直す（タブを見ただけでは増えない）。
@@ -111,6 +111,26 @@ Public Class SettingsTests
         Assert.Equal("マンション", Sql("SELECT group_concat(Kind_name) FROM Kind WHERE Syubetu = 0"))
         Assert.Equal("共同住宅", Sql("SELECT Category_name FROM CategoryType WHERE Syubetu = 0"))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Kind WHERE Syubetu = 1"))
+    End Sub
+
+    ' タイプ表示と特色表示のチェックは、利用者のクリックでその場でカテゴリに入り、外れる（別のセルへ移らなくても）。
+    Private Shared Function Live(ByVal grd As DataGridView) As Integer
+        Return Table(grd).Rows.Cast(Of DataRow).Count(Function(r) r.RowState <> DataRowState.Deleted)
+    End Function
+
+    <Fact>
+    Public Sub TicksTakeEffectOnTheClick()
+        Started()
+        Dim counts As New List(Of Integer)
+        InSettings(Sub(f)
+                       For Each g As DataGridView In {f.grdType, f.grdTokusyoku, f.grdType}
+                           Dim col As Integer = If(g Is f.grdType, g.Columns("clmTypeCheck").Index, g.Columns("clmTokuCheck").Index), row As Integer = If(g Is f.grdType, 1, 2)
+                           g.CurrentCell = g(col, row)
+                           CallPrivate(g, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
+                           counts.Add(Live(If(g Is f.grdType, f.grdKind, f.grdTrait)))
+                       Next
+                   End Sub)
+        Assert.Equal({1, 3, 2}, counts)
     End Sub
 
     ' 特色表示: 特色をカテゴリに加え、表示名を付けると Category と Trait を書き直す（タブを見ただけでは増えない）。
@@ -161,6 +181,23 @@ Public Class SettingsTests
         Assert.Equal(2L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE Syubetu = 0"))
         Assert.Equal({False, True, True}, icons)
         Assert.False(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
+    End Sub
+
+    ' 検索条件表示の並べ替え: ↓↑ を続けて押すたびに選んだセットが動き、保存した SortNo が後に付く。
+    <Fact>
+    Public Sub SearchSetsMoveOnEveryUpAndDown()
+        Started()
+        Dim names As New List(Of String)
+        InSettings(Sub(f)
+                       f.grdSearchSet.CurrentCell = f.grdSearchSet(2, 0)
+                       For Each b As String In {"btnDOWN_Click", "btnUP_Click", "btnDOWN_Click", "btnUP_Click", "btnDOWN_Click"}
+                           Click(f, b)
+                           names.Add(f.grdSearchSet.CurrentRow.Index & ":" & f.grdSearchSet.CurrentRow.Cells("clmSetName").Value.ToString)
+                       Next
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal({"1:10万円以下", "0:10万円以下", "1:10万円以下", "0:10万円以下", "1:10万円以下"}, names)
+        Assert.Equal("ペット可,10万円以下", Sql("SELECT group_concat(SetName) FROM (SELECT SetName FROM SearchSet WHERE Syubetu = 0 ORDER BY SortNo)"))
     End Sub
 
     ' メール送受信: アドレス、テンプレート、署名を settings.xml に書く。保存は fullupload を作り、作業中の画像を公開用へ写す。
