@@ -67,6 +67,15 @@ Partial Public Class frmSettings
     grd.DataSource = ds
   End Sub
 
+  ' Mono は Delete キーで表の行を消すときに UserDeletingRow と UserDeletedRow を起こさない（.NET は起こす）ため、消す前と後にそのハンドラを呼ぶ。
+  Private Sub grdCategory_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles grdCategory.KeyDown, grdTypeCategory.KeyDown
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.KeyCode = Keys.Delete AndAlso Not grd.IsCurrentCellInEditMode AndAlso grd.SelectedRows.Count = 1 AndAlso Not grd.SelectedRows(0).IsNewRow Then
+      If grd Is grdCategory Then grdCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.SelectedRows(0))) Else grdTypeCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.SelectedRows(0)))
+      BeginInvoke(Sub() If grd Is grdCategory Then grdCategory_UserDeletedRow(grd, Nothing) Else grdTypeCategory_UserDeletedRow(grd, Nothing))
+    End If
+  End Sub
+
   ' Mono は画像の列の DBNull（アイコンの無い検索条件セット）を描くと例外になる（.NET は空で描く）ため、空にして描かせる。
   Private Sub grdSearchSet_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grdSearchSet.CellFormatting
     If TypeOf e.Value Is DBNull AndAlso grdSearchSet.Columns(e.ColumnIndex).Name = "clmIcon" Then

@@ -133,6 +133,27 @@ Public Class SettingsTests
         Assert.Equal({1, 3, 2}, counts)
     End Sub
 
+    ' 特色表示・タイプ表示: 選んだカテゴリを Delete キーで消すと、そのカテゴリの特色・タイプのチェックも外れ、消えて保存される。
+    <Fact>
+    Public Sub CategoriesAreDeletedWithTheDeleteKey()
+        Started()
+        Dim ticked As New List(Of Object)
+        InSettings(Sub(f)
+                       For Each g As DataGridView In {f.grdCategory, f.grdTypeCategory}
+                           g.CurrentCell = g(0, 0)
+                           CallPrivate(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                           Application.DoEvents()
+                       Next
+                       ticked.Add(f.grdTokusyoku.Rows(0).Cells("clmTokuCheck").Value)
+                       ticked.Add(f.grdType.Rows(0).Cells("clmTypeCheck").Value)
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal(New Object() {False, False}, ticked)
+        For Each table As String In {"Category", "Trait", "CategoryType", "Kind"}
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM " & table & " WHERE Syubetu = 0"))
+        Next
+    End Sub
+
     ' 特色表示: 特色をカテゴリに加え、表示名を付けると Category と Trait を書き直す（タブを見ただけでは増えない）。
     <Fact>
     Public Sub TraitsAreAddedWithTheirDisplayNames()
