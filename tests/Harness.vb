@@ -154,8 +154,8 @@ Public Module Harness
                                    ' MsgBox（Mono の MessageBoxForm）は題名と本文を記録する
                                    Dim msg As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                    seen.Add(f.Text & If(msg Is Nothing, "", ":" & CStr(msg.GetValue(f))))
-                                   ' エラーの表示（題名か本文にエラー）はテストの失敗にする（答えは返して先へ進める）
-                                   If seen.Last().Contains("エラー") AndAlso failure Is Nothing Then failure = New Exception("エラーが表示された: " & seen.Last() & " " & File.ReadAllText(Dir & "DynamicHP.log", Text.Encoding.GetEncoding("shift_jis")).Split(ChrW(13))(0))
+                                   ' エラーの表示（題名か本文にエラー）はテストの失敗にし、ログの最新の行を添える（答えは返して先へ進める）
+                                   If seen.Last().Contains("エラー") AndAlso failure Is Nothing Then failure = New Exception("エラーが表示された: " & seen.Last() & " " & If(File.Exists(Dir & "DynamicHP.log"), File.ReadAllText(Dir & "DynamicHP.log", Text.Encoding.GetEncoding("shift_jis")).Split(ChrW(13))(0), ""))
                                    Dim a As Object = If(queue.Count > 0, queue.Dequeue(), Nothing)
                                    ' 答えはこの Tick を抜けてから返す（答えがまたダイアログを開くことがある）
                                    f.BeginInvoke(Sub()
