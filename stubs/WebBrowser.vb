@@ -37,7 +37,10 @@ Namespace Global.System.Windows.Forms
                                 html = client.DownloadString(urlString)
                             End Using
                         Else
-                            html = File.ReadAllText(urlString)
+                            ' 読む間もプログラムがそのページを書き直せるよう、書き込みを妨げずに開く。
+                            Using reader As New StreamReader(New FileStream(urlString, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete))
+                                html = reader.ReadToEnd()
+                            End Using
                         End If
                     Catch ex As Exception
                     End Try
