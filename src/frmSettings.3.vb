@@ -67,12 +67,46 @@ Partial Public Class frmSettings
     grd.DataSource = ds
   End Sub
 
-  ' Mono は Delete キーで表の行を消すときに UserDeletingRow と UserDeletedRow を起こさない（.NET は起こす）ため、消す前と後にそのハンドラを呼ぶ。
+  ' Mono は Delete キーで表の行を消すときに UserDeletingRow と UserDeletedRow を起こさない（.NET は起こす）ため、消す前と後にそのハンドラを呼ぶ（次の行へ移るときの選択の処理は消した行がまだ並ぶうちに起きるため、後でもう一度呼ぶ）。
   Private Sub grdCategory_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles grdCategory.KeyDown, grdTypeCategory.KeyDown
     Dim grd As DataGridView = DirectCast(sender, DataGridView)
     If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.KeyCode = Keys.Delete AndAlso Not grd.IsCurrentCellInEditMode AndAlso grd.SelectedRows.Count = 1 AndAlso Not grd.SelectedRows(0).IsNewRow Then
       If grd Is grdCategory Then grdCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.SelectedRows(0))) Else grdTypeCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.SelectedRows(0)))
-      BeginInvoke(Sub() If grd Is grdCategory Then grdCategory_UserDeletedRow(grd, Nothing) Else grdTypeCategory_UserDeletedRow(grd, Nothing))
+      BeginInvoke(Sub() If grd Is grdCategory Then grdCategory_UserDeletedRow(grd, Nothing) : grdCategory_SelectionChanged(grd, Nothing) Else grdTypeCategory_UserDeletedRow(grd, Nothing) : grdTypeCategory_SelectionChanged(grd, Nothing))
+    End If
+  End Sub
+
+  ' Mono は新しい行に入っただけで行を足し、前の行が最後の行ならその行や入力した行を取り消す（.NET は入力を始めたときに足す）ため、入ったときは足し終えたことにして前の行の編集を確定する。
+  Private Sub grdNewRow_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdCondValue.RowEnter, grdCategory.RowEnter, grdTypeCategory.RowEnter
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.RowIndex = grd.NewRowIndex AndAlso grd.DataSource IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem Is Nothing Then
+      GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(grd, True)
+      grd.BindingContext(grd.DataSource).EndCurrentEdit()
+      If grd.CurrentCell.RowIndex <> e.RowIndex Then grd.CurrentCell = grd(e.ColumnIndex, e.RowIndex)
+    End If
+  End Sub
+
+  ' そのため新しい行で打ち込みを始めたときに .NET と同じく行を足してその行を編集させ、追加後の処理を呼ぶ（マウスで始めた編集は .NET と同じく行を足さない）。
+  Private Sub grdNewRow_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles grdCondValue.CellBeginEdit, grdCategory.CellBeginEdit, grdTypeCategory.CellBeginEdit
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.RowIndex = grd.NewRowIndex AndAlso grd.DataSource IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem Is Nothing Then
+      e.Cancel = True
+      If Control.MouseButtons <> MouseButtons.None Then Exit Sub
+      GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(grd, False)
+      grd.BindingContext(grd.DataSource).AddNew()
+      If grd Is grdCategory Then grdCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
+      If grd Is grdTypeCategory Then grdTypeCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
+      grd.BeginEdit(True)
+    End If
+  End Sub
+
+  ' Mono は足した行を確定すると同じ行をもう一度並べる（.NET は並べない）ため、編集を終えたときか行を離れるときに確定して余分な行を消す。
+  Private Sub grdNewRow_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdCondValue.CellEndEdit, grdCategory.CellEndEdit, grdTypeCategory.CellEndEdit, grdCondValue.RowLeave, grdCategory.RowLeave, grdTypeCategory.RowLeave
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    Dim drv As DataRowView = TryCast(grd.Rows(e.RowIndex).DataBoundItem, DataRowView)
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso drv IsNot Nothing AndAlso drv.IsNew Then
+      grd.BindingContext(grd.DataSource).EndCurrentEdit()
+      grd.Rows.RemoveAt(grd.NewRowIndex - 1)
     End If
   End Sub
 

@@ -61,20 +61,25 @@ Public Class SettingsTests
         Assert.True(reopened)
     End Sub
 
-    ' 検索条件項目値: 値の一覧と表示種別を cond_base_settings.csv に書き、部品の雛形に選択肢を埋める。
+    ' 検索条件項目値: 利用者と同じく新しい行に打ち込んで値を二つ足し、選んだ値を Delete キーで消すと、値の一覧と表示種別を
+    ' cond_base_settings.csv に書き、部品の雛形に選択肢を埋める。
     <Fact>
     Public Sub ConditionValuesGoToTheCsvAndTheParts()
         Started()
         Dim reopened As Integer
         InSettings(Sub(f)
-                       Table(f.grdCondValue).Rows.Add(70000)
+                       Dim g As DataGridView = f.grdCondValue
+                       Assert.False(Refused(g, "70000", g.NewRowIndex))
+                       Assert.False(Refused(g, "150000", g.NewRowIndex))
+                       g.CurrentCell = g(0, 1)
+                       CallPrivate(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                        f.chkSyubetu3.Checked = False
                        f.AllSave()
                    End Sub)
         InSettings(Sub(f) reopened = Table(f.grdCondValue).Rows.Count)
         Dim csv As String = File.ReadAllText(Dir & "dyn/work/p/settings/cond_base_settings.csv")
         Assert.StartsWith("""sb"",""0/1""" & vbCrLf, csv)
-        Assert.Contains("""pricef"",""30000/50000/70000/100000""", csv)
+        Assert.Contains("""pricef"",""30000/70000/100000/150000""", csv)
         Assert.Contains("<option value=""70000""[[ %pricef70000_sel% ]]>", File.ReadAllText(Dir & "dyn/work/p/parts/left_cond_base_set0.txt"))
         Assert.Contains("[[ %walk-1_sel% ]]", File.ReadAllText(Dir & "dyn/work/s/parts/cond_set2.txt"))
         Assert.Equal(4, reopened)
@@ -133,25 +138,28 @@ Public Class SettingsTests
         Assert.Equal({1, 3, 2}, counts)
     End Sub
 
-    ' 特色表示・タイプ表示: 選んだカテゴリを Delete キーで消すと、そのカテゴリの特色・タイプのチェックも外れ、消えて保存される。
+    ' 特色表示・タイプ表示: 利用者と同じく新しい行に打ち込んでカテゴリを足し、元のカテゴリを Delete キーで消し、足したカテゴリに
+    ' 特色・タイプをチェックし、名前を変えて新しい行へ移ると、そのとおりに保存される（消したカテゴリのチェックも消える）。
     <Fact>
-    Public Sub CategoriesAreDeletedWithTheDeleteKey()
+    Public Sub CategoriesAreAddedRenamedAndDeletedInTheGrid()
         Started()
-        Dim ticked As New List(Of Object)
         InSettings(Sub(f)
                        For Each g As DataGridView In {f.grdCategory, f.grdTypeCategory}
+                           Dim ticks As DataGridView = If(g Is f.grdCategory, f.grdTokusyoku, f.grdType), col As Integer = ticks.Columns(If(g Is f.grdCategory, "clmTokuCheck", "clmTypeCheck")).Index
+                           g.CurrentCell = g(0, 0)
+                           Assert.False(Refused(g, "住環境", g.NewRowIndex))
                            g.CurrentCell = g(0, 0)
                            CallPrivate(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                            Application.DoEvents()
+                           ticks.CurrentCell = ticks(col, 0)
+                           CallPrivate(ticks, "OnCellContentClick", New DataGridViewCellEventArgs(col, 0))
+                           Assert.False(Refused(g, "住まい", 0))
+                           g.CurrentCell = g(0, g.NewRowIndex)
                        Next
-                       ticked.Add(f.grdTokusyoku.Rows(0).Cells("clmTokuCheck").Value)
-                       ticked.Add(f.grdType.Rows(0).Cells("clmTypeCheck").Value)
                        f.AllSave()
                    End Sub)
-        Assert.Equal(New Object() {False, False}, ticked)
-        For Each table As String In {"Category", "Trait", "CategoryType", "Kind"}
-            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM " & table & " WHERE Syubetu = 0"))
-        Next
+        Assert.Equal("住まい:オートロック", Sql("SELECT group_concat(c.Category_name || ':' || t.Trait_name) FROM Category c LEFT JOIN Trait t ON t.Syubetu = c.Syubetu AND t.Category_no = c.Category_no WHERE c.Syubetu = 0"))
+        Assert.Equal("住まい:マンション", Sql("SELECT group_concat(c.Category_name || ':' || k.Kind_name) FROM CategoryType c LEFT JOIN Kind k ON k.Syubetu = c.Syubetu AND k.Category_no = c.Category_no WHERE c.Syubetu = 0"))
     End Sub
 
     ' 特色表示: 特色をカテゴリに加え、表示名を付けると Category と Trait を書き直す（タブを見ただけでは増えない）。
