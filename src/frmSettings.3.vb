@@ -96,17 +96,10 @@ Partial Public Class frmSettings
       grd.BindingContext(grd.DataSource).AddNew()
       If grd Is grdCategory Then grdCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
       If grd Is grdTypeCategory Then grdTypeCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
-      grd.BeginEdit(True)
-    End If
-  End Sub
-
-  ' Mono は足した行を確定すると同じ行をもう一度並べる（.NET は並べない）ため、編集を終えたときか行を離れるときに確定して余分な行を消す。
-  Private Sub grdNewRow_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdCondValue.CellEndEdit, grdCategory.CellEndEdit, grdTypeCategory.CellEndEdit, grdCondValue.RowLeave, grdCategory.RowLeave, grdTypeCategory.RowLeave
-    Dim grd As DataGridView = DirectCast(sender, DataGridView)
-    Dim drv As DataRowView = TryCast(grd.Rows(e.RowIndex).DataBoundItem, DataRowView)
-    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso drv IsNot Nothing AndAlso drv.IsNew Then
+      ' Mono は足した行を確定すると同じ行をもう一度並べる（.NET は並べない）ため、すぐ確定して余分な行を消す（入力の検査で断ったときも Mono は確定する）。
       grd.BindingContext(grd.DataSource).EndCurrentEdit()
       grd.Rows.RemoveAt(grd.NewRowIndex - 1)
+      grd.BeginEdit(True)
     End If
   End Sub
 
