@@ -387,6 +387,13 @@ Partial Public Class frmDesign
 
     End Sub
 
+    ' Mono は入力の検査で断って（または Esc で）編集を取り消すと表からキーの入力先を外す（.NET は表に残す）ため、表に戻す。
+    Private Sub grd_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles grdDetailHead.ControlRemoved, grdListHead.ControlRemoved, _
+        grdListItem.ControlRemoved, grdDetailItem.ControlRemoved, grdDetailBottom.ControlRemoved, grdListItemSMF.ControlRemoved, grdDetailItemSMF.ControlRemoved
+        Dim grd As DataGridView = DirectCast(sender, DataGridView)
+        If grd.GetContainerControl().ActiveControl Is e.Control Then grd.Focus()
+    End Sub
+
     '' SMF項目スタイル 入力制限
     Private Sub grdItemSMF_CellBeginEdit(ByVal sender As System.Object, _
                                         ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) _

@@ -103,6 +103,12 @@ Partial Public Class frmSettings
     End If
   End Sub
 
+  ' Mono は入力の検査で断って（または Esc で）編集を取り消すと表からキーの入力先を外す（.NET は表に残す）ため、表に戻す。
+  Private Sub grd_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles grdCondValue.ControlRemoved, grdCategory.ControlRemoved, grdTrait.ControlRemoved, grdTypeCategory.ControlRemoved, grdKind.ControlRemoved, grdStation.ControlRemoved, grdFixedKey.ControlRemoved
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    If grd.GetContainerControl().ActiveControl Is e.Control Then grd.Focus()
+  End Sub
+
   ' Mono は画像の列の DBNull（アイコンの無い検索条件セット）を描くと例外になる（.NET は空で描く）ため、空にして描かせる。
   Private Sub grdSearchSet_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grdSearchSet.CellFormatting
     If TypeOf e.Value Is DBNull AndAlso grdSearchSet.Columns(e.ColumnIndex).Name = "clmIcon" Then
