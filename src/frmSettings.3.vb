@@ -76,11 +76,18 @@ Partial Public Class frmSettings
     End If
   End Sub
 
+  ' Mono の表が新しい行を足したかを持つ内部の印と、Mono で row が表の新しい行（結び付いた行の無い最後の行）か。
+  Private Shared ReadOnly NewRowEditing As Reflection.FieldInfo = GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+
+  Private Shared Function IsMonoNewRow(ByVal grd As DataGridView, ByVal row As Integer) As Boolean
+    Return Type.GetType("Mono.Runtime") IsNot Nothing AndAlso row = grd.NewRowIndex AndAlso grd.DataSource IsNot Nothing AndAlso grd.Rows(row).DataBoundItem Is Nothing
+  End Function
+
   ' Mono は新しい行に入っただけで行を足し、前の行が最後の行ならその行や入力した行を取り消す（.NET は入力を始めたときに足す）ため、入ったときは足し終えたことにして前の行の編集を確定する。
   Private Sub grdNewRow_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdCondValue.RowEnter, grdCategory.RowEnter, grdTypeCategory.RowEnter
     Dim grd As DataGridView = DirectCast(sender, DataGridView)
-    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.RowIndex = grd.NewRowIndex AndAlso grd.DataSource IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem Is Nothing Then
-      GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(grd, True)
+    If IsMonoNewRow(grd, e.RowIndex) Then
+      NewRowEditing.SetValue(grd, True)
       grd.BindingContext(grd.DataSource).EndCurrentEdit()
       If grd.CurrentCell.RowIndex <> e.RowIndex Then grd.CurrentCell = grd(e.ColumnIndex, e.RowIndex)
     End If
@@ -89,10 +96,10 @@ Partial Public Class frmSettings
   ' そのため新しい行で打ち込みを始めたときに .NET と同じく行を足してその行を編集させ、追加後の処理を呼ぶ（マウスで始めた編集は .NET と同じく行を足さない）。
   Private Sub grdNewRow_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles grdCondValue.CellBeginEdit, grdCategory.CellBeginEdit, grdTypeCategory.CellBeginEdit
     Dim grd As DataGridView = DirectCast(sender, DataGridView)
-    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso e.RowIndex = grd.NewRowIndex AndAlso grd.DataSource IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem Is Nothing Then
+    If IsMonoNewRow(grd, e.RowIndex) Then
       e.Cancel = True
       If Control.MouseButtons <> MouseButtons.None Then Exit Sub
-      GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(grd, False)
+      NewRowEditing.SetValue(grd, False)
       grd.BindingContext(grd.DataSource).AddNew()
       If grd Is grdCategory Then grdCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
       If grd Is grdTypeCategory Then grdTypeCategory_UserAddedRow(grd, New DataGridViewRowEventArgs(grd.CurrentRow))
