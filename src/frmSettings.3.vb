@@ -110,6 +110,18 @@ Partial Public Class frmSettings
     End If
   End Sub
 
+  ' 足した行はすぐ確定している（.NET は値を確定するまで取り消せる）ため、Esc や空の入力で値の無いまま編集を終えたときは .NET と同じくその行を消す（編集を終えてから消す）。
+  Private Sub grdNewRow_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles grdCondValue.ControlRemoved, grdCategory.ControlRemoved, grdTypeCategory.ControlRemoved
+    Dim grd As DataGridView = DirectCast(sender, DataGridView)
+    BeginInvoke(Sub()
+                  Dim drv As DataRowView = If(grd.CurrentRow Is Nothing, Nothing, TryCast(grd.CurrentRow.DataBoundItem, DataRowView))
+                  If Type.GetType("Mono.Runtime") Is Nothing OrElse drv Is Nothing OrElse drv.Row.RowState <> DataRowState.Added OrElse Convert.ToString(grd.CurrentCell.Value) <> "" OrElse grd.IsCurrentCellInEditMode Then Exit Sub
+                  If grd Is grdCategory Then grdCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.CurrentRow))
+                  If grd Is grdTypeCategory Then grdTypeCategory_UserDeletingRow(grd, New DataGridViewRowCancelEventArgs(grd.CurrentRow))
+                  grd.BindingContext(grd.DataSource).RemoveAt(grd.CurrentRow.Index)
+                End Sub)
+  End Sub
+
   ' Mono は入力の検査で断って（または Esc で）編集を取り消すと表からキーの入力先を外す（.NET は表に残す）ため、表に戻す。
   Private Sub grd_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles grdCondValue.ControlRemoved, grdCategory.ControlRemoved, grdTrait.ControlRemoved, grdTypeCategory.ControlRemoved, grdKind.ControlRemoved, grdStation.ControlRemoved, grdFixedKey.ControlRemoved
     Dim grd As DataGridView = DirectCast(sender, DataGridView)

@@ -242,6 +242,13 @@ Partial Public Class frmSettings
     End Sub
 
 
+    ' Mono は入力を数値に直してから CellValidating を起こし、直せない入力は DataError で黙って断る（.NET は直す前に CellValidating を起こす）ため、そのときはここで入力の検査を呼ぶ。
+    Private Sub grdCondValue_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles grdCondValue.DataError
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.grdCondValue.IsCurrentCellInEditMode Then
+            grdCondValue_CellValidating(sender, Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, New Object() {e.ColumnIndex, e.RowIndex, Me.grdCondValue.CurrentCell.EditedFormattedValue}, Nothing))
+        End If
+    End Sub
+
     Private Sub cmbCond_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCond.SelectedIndexChanged
         Dim intR As Integer
         Dim selR As ComboItem

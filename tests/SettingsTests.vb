@@ -85,22 +85,63 @@ Public Class SettingsTests
         Assert.Equal(4, reopened)
     End Sub
 
-    ' 表の入力検査（打ち込んで確定する）: 値の一覧は数字だけ（数字にならない文字は Mono の表自身が黙って断る）、カテゴリ名は空と記号 " ' ~ ^ | ; をメッセージで断る。
+    ' 表の入力検査（打ち込んで確定する）: 値の一覧は小数も取り、カテゴリ名は空と記号 " ' ~ ^ | ; をメッセージで断る。
     <Fact>
-    Public Sub GridInputRulesRefuseNonNumbersEmptyNamesAndSymbols()
+    Public Sub GridInputRulesRefuseEmptyNamesAndSymbols()
         Started()
         Dim refusals As New List(Of Boolean)
         Dim seen = InSettings(Sub(f)
-                                  refusals.Add(Refused(f.grdCondValue, "7万"))
                                   refusals.Add(Refused(f.grdCondValue, "75000.5"))
                                   refusals.Add(Refused(f.grdCategory, ""))
                                   refusals.Add(Refused(f.grdCategory, "設備|2"))
                                   refusals.Add(Refused(f.grdTypeCategory, "集合'住宅"))
                                   refusals.Add(Refused(f.grdTypeCategory, "共同住宅"))
                               End Sub)
-        Assert.Equal({True, False, True, True, True, False}, refusals)
+        Assert.Equal({False, True, True, True, False}, refusals)
         Assert.Equal({"入力制限:空文字は設定できません。", "入力制限:設定できない記号が入力されています。"}, seen.Skip(1).Take(2).Select(Function(m) m.Split(ChrW(13), ChrW(10))(0)))
         Assert.Equal(4, seen.Count)
+    End Sub
+
+    ' 検索条件項目値: 新しい行に打ち込んだ数字でない値はコードの検査が「半角数字以外」のメッセージで断り、Esc でその行は消える。
+    ' その後の保存、条件の切り替え、行のクリックでも表は壊れず、保存した一覧も元のまま。
+    <Fact>
+    Public Sub NonNumberValueGetsTheMessageAndLeavesTheGridWhole()
+        Started()
+        Dim rows As Integer
+        Dim seen = InSettings(Sub(f)
+                                  Dim g As DataGridView = f.grdCondValue
+                                  Assert.True(Refused(g, "abc", g.NewRowIndex))
+                                  Application.DoEvents()
+                                  f.btnSave.PerformClick()
+                                  f.cmbCond.SelectedIndex = 2
+                                  f.cmbCond.SelectedIndex = 0
+                                  Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(0, 1, False)
+                                  CallPrivate(g, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
+                                  rows = g.RowCount
+                              End Sub)
+        Assert.Equal("入力制限:半角数字以外は設定できません。", seen(1))
+        Assert.Equal(4, rows)
+        Assert.Contains("""pricef"",""30000/50000/100000""", File.ReadAllText(Dir & "dyn/work/p/settings/cond_base_settings.csv"))
+    End Sub
+
+    ' 特色表示・タイプ表示: 新しい行に打ち込み始めて Esc で止めたカテゴリは .NET と同じく足されず、その後に足したカテゴリだけが保存される。
+    <Fact>
+    Public Sub CategoryStoppedWithEscIsNotAdded()
+        Started()
+        InSettings(Sub(f)
+                       For Each g As DataGridView In {f.grdCategory, f.grdTypeCategory}
+                           g.CurrentCell = g(g.CurrentCell.ColumnIndex, g.NewRowIndex)
+                           g.BeginEdit(True)
+                           g.EditingControl.Text = "x"
+                           CallPrivate(g, "ProcessDialogKey", Keys.Escape)
+                           CallPrivate(g, "ProcessDialogKey", Keys.Escape)
+                           Application.DoEvents()
+                           Assert.False(Refused(g, "住環境", g.NewRowIndex))
+                       Next
+                       f.AllSave()
+                   End Sub)
+        Assert.Equal("設備,住環境", Sql("SELECT group_concat(Category_name) FROM (SELECT Category_name FROM Category WHERE Syubetu = 0 ORDER BY Sort_no)"))
+        Assert.Equal("集合住宅,住環境", Sql("SELECT group_concat(Category_name) FROM (SELECT Category_name FROM CategoryType WHERE Syubetu = 0 ORDER BY Sort_no)"))
     End Sub
 
     ' タイプ表示: ランクをカテゴリから外し、カテゴリ名を変えると CategoryType と Kind を書き直す（タブを見ただけでは増えない）。
