@@ -188,6 +188,8 @@ Partial Public Class frmDesign
             ' Both grids need at least four rows. Row index 3 is the width row in the header grid
             ' and the alignment row in the item grid. The validation, IME and width-total handlers
             ' depend on this same index.
+            ' Mono は表の窓を初めて作るときに結び直して行を作り直し、行の見出しが消える（.NET は作り直さない）ため、先に窓を作っておく（列幅の値もこのとき入る）。
+            head.Handle.ToString()
             head.Rows(0).HeaderCell.Value = "１段目"
             head.Rows(1).HeaderCell.Value = "２段目"
             head.Rows(2).HeaderCell.Value = "３段目"

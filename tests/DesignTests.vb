@@ -77,6 +77,23 @@ Public Class DesignTests
         Assert.Equal({"デザイン設定", "入力制限:半角数字以外は設定できません。", "入力制限:空文字は設定できません。"}, seen)
     End Sub
 
+    ' 開いたときから、一覧・詳細の見出しの表は行の名前（１段目 … 列幅(px)）を持ち、列幅系はその列幅の行の合計（初期値 586px と 875px）を示す。
+    <Fact>
+    Public Sub HeadingGridsShowRowTitlesAndTheWidthTotalOnOpening()
+        Started()
+        Dim read As New List(Of String)
+        InDesign(Sub(f)
+                     For Each g As DataGridView In {f.grdListHead, f.grdDetailHead}
+                         Shown(g)
+                         read.Add(String.Join(",", g.Rows.Cast(Of DataGridViewRow).Take(4).Select(Function(r) r.HeaderCell.Value)))
+                         read.Add("列幅系：" & g.Rows(3).Cells.Cast(Of DataGridViewCell).Sum(Function(c) CInt(c.Value)) & "px")
+                     Next
+                     read.Add(f.lblListWidth.Text)
+                     read.Add(f.lblListWidthDet.Text)
+                 End Sub)
+        Assert.Equal({"１段目,２段目,３段目,列幅(px)", "列幅系：586px", "１段目,２段目,３段目,列幅(px)", "列幅系：875px", "列幅系：586px", "列幅系：875px"}, read)
+    End Sub
+
     ' 画像の差し替え: 選んだ画像を作業用へ写し、保存で公開用へ。画像があっても画面は開ける。
     <Fact>
     Public Sub ReplacedImagesAreCopiedAndTheScreenReopens()
