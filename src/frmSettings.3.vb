@@ -122,6 +122,15 @@ Partial Public Class frmSettings
                 End Sub)
   End Sub
 
+  ' Mono のタブや条件の一覧は、表の編集が入力の検査で断られて編集中のままでも切り替わり、開く（.NET は表から離さない）ため、止める。
+  Private Sub TabControl_Deselecting(ByVal sender As Object, ByVal e As TabControlCancelEventArgs) Handles TabControl.Deselecting
+    e.Cancel = Type.GetType("Mono.Runtime") IsNot Nothing AndAlso TypeOf ActiveControl Is IDataGridViewEditingControl
+  End Sub
+
+  Private Sub cmbCond_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCond.DropDown
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso grdCondValue.IsCurrentCellInEditMode Then BeginInvoke(Sub() cmbCond.DroppedDown = False)
+  End Sub
+
   ' Mono は入力の検査で断って（または Esc で）編集を取り消すと表からキーの入力先を外す（.NET は表に残す）ため、表に戻す。
   Private Sub grd_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles grdCondValue.ControlRemoved, grdCategory.ControlRemoved, grdTrait.ControlRemoved, grdTypeCategory.ControlRemoved, grdKind.ControlRemoved, grdStation.ControlRemoved, grdFixedKey.ControlRemoved
     Dim grd As DataGridView = DirectCast(sender, DataGridView)

@@ -102,15 +102,25 @@ Public Class SettingsTests
         Assert.Equal(4, seen.Count)
     End Sub
 
-    ' 検索条件項目値: 新しい行に打ち込んだ数字でない値はコードの検査が「半角数字以外」のメッセージで断り、Esc でその行は消える。
-    ' その後の保存、条件の切り替え、行のクリックでも表は壊れず、保存した一覧も元のまま。
+    ' 検索条件項目値: 新しい行に打ち込んだ数字でない値はコードの検査が「半角数字以外」のメッセージで断り、直すか Esc で止めるまで
+    ' タブは切り替わらず、条件の一覧も開かない。Esc でその行は消え、その後の保存、条件の切り替え、行のクリックでも表は壊れず、保存した一覧も元のまま。
     <Fact>
     Public Sub NonNumberValueGetsTheMessageAndLeavesTheGridWhole()
         Started()
-        Dim rows As Integer
+        Dim rows As Integer, tab As Integer, dropped As Boolean
         Dim seen = InSettings(Sub(f)
                                   Dim g As DataGridView = f.grdCondValue
-                                  Assert.True(Refused(g, "abc", g.NewRowIndex))
+                                  f.TabControl.SelectedTab = f.tabCondValue
+                                  g.CurrentCell = g(0, g.NewRowIndex)
+                                  g.BeginEdit(True)
+                                  g.EditingControl.Text = "abc"
+                                  Assert.False(g.EndEdit())
+                                  f.TabControl.SelectedIndex = 0
+                                  tab = f.TabControl.SelectedIndex
+                                  f.cmbCond.DroppedDown = True
+                                  Application.DoEvents()
+                                  dropped = f.cmbCond.DroppedDown
+                                  CallPrivate(g, "ProcessDialogKey", Keys.Escape)
                                   Application.DoEvents()
                                   f.btnSave.PerformClick()
                                   f.cmbCond.SelectedIndex = 2
@@ -119,7 +129,9 @@ Public Class SettingsTests
                                   CallPrivate(g, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0))
                                   rows = g.RowCount
                               End Sub)
-        Assert.Equal("入力制限:半角数字以外は設定できません。", seen(1))
+        Assert.Equal({"各種設定", "入力制限:半角数字以外は設定できません。"}, seen)
+        Assert.Equal(1, tab)
+        Assert.False(dropped)
         Assert.Equal(4, rows)
         Assert.Contains("""pricef"",""30000/50000/100000""", File.ReadAllText(Dir & "dyn/work/p/settings/cond_base_settings.csv"))
     End Sub
