@@ -128,7 +128,7 @@ Partial Public Class frmSettings
   End Sub
 
   Private Sub cmbCond_DropDown(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCond.DropDown
-    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso grdCondValue.IsCurrentCellInEditMode Then BeginInvoke(Sub() cmbCond.DroppedDown = False)
+    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso TypeOf ActiveControl Is IDataGridViewEditingControl Then BeginInvoke(Sub() cmbCond.DroppedDown = False)
   End Sub
 
   ' Mono は入力の検査で断って（または Esc で）編集を取り消すと表からキーの入力先を外す（.NET は表に残す）ため、表に戻す。
