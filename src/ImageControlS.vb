@@ -55,6 +55,7 @@ Public Class ImageControlS
                         hStream.Close()
                         hStream.Dispose()
                         hStream = Nothing
+                        Me.picImage.Image.Dispose()
                     End If
                     ' The stream stays open in hStream because an image made by Image.FromStream
                     ' needs its stream for its whole lifetime.
@@ -87,6 +88,8 @@ Public Class ImageControlS
             hStream.Close()
             hStream.Dispose()
             hStream = Nothing
+            Me.picImage.Image.Dispose()
+            Me.picImage.Image = Nothing
         End If
     End Sub
     ''' <summary>
@@ -158,6 +161,7 @@ Public Class ImageControlS
                 hStream.Dispose()
                 hStream = Nothing
                 Me.picImage.Image.Dispose()
+                Me.picImage.Image = Nothing
             End If
         End If
     End Sub
