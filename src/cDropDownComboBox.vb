@@ -52,8 +52,10 @@ Public Class dgvDropDownCells
         RemoveHandler TryCast(sender, DataGridView).CellEnter, AddressOf ShowDropDown
         ' Remembers the last current cell. The first click after coming back opens the editor only
         ' if it lands on this same cell.
-        CurrentRow = dgv.CurrentCell.RowIndex
-        CurrentCol = dgv.CurrentCell.ColumnIndex
+        If dgv.CurrentCell IsNot Nothing Then
+            CurrentRow = dgv.CurrentCell.RowIndex
+            CurrentCol = dgv.CurrentCell.ColumnIndex
+        End If
     End Sub
     Private Sub AddGridMouseEvent(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim dgv As DataGridView = TryCast(sender, DataGridView)
@@ -119,7 +121,7 @@ Public Class dgvDropDownCells
         Dim oldValue As String = ""
         ' The old value is taken before the formatted value is written, so the change test below
         ' compares before and after.
-        oldValue = dgv(e.ColumnIndex, e.RowIndex).Value.ToString
+        oldValue = Convert.ToString(dgv(e.ColumnIndex, e.RowIndex).Value)
         dgv(e.ColumnIndex, e.RowIndex).Value = e.FormattedValue
         If Not Loading Then
             ' Only the first three rows are checked and copied, and only while SyncHead is ticked.
@@ -140,7 +142,7 @@ Public Class dgvDropDownCells
                 End If
                 ' dgvHead is addressed by the same column and row, so it needs at least as many
                 ' columns and rows 0 to 2.
-                If dgv(e.ColumnIndex, e.RowIndex).Value.ToString <> oldValue Then _
+                If Not e.Cancel AndAlso dgv(e.ColumnIndex, e.RowIndex).Value.ToString <> oldValue Then _
                       _dgvHead(e.ColumnIndex, e.RowIndex).Value = dgv(e.ColumnIndex, e.RowIndex).Value
             End If
         End If
@@ -190,8 +192,10 @@ Public Class dgvDropDownSingleCells
         RemoveHandler TryCast(sender, DataGridView).MouseDown, AddressOf AddGridMouseEvent
         RemoveHandler TryCast(sender, DataGridView).CellEnter, AddressOf AddCellEnterEvent
         RemoveHandler TryCast(sender, DataGridView).CellEnter, AddressOf ShowDropDown
-        CurrentRow = dgv.CurrentCell.RowIndex
-        CurrentCol = dgv.CurrentCell.ColumnIndex
+        If dgv.CurrentCell IsNot Nothing Then
+            CurrentRow = dgv.CurrentCell.RowIndex
+            CurrentCol = dgv.CurrentCell.ColumnIndex
+        End If
     End Sub
     Private Sub AddGridMouseEvent(ByVal sender As Object, ByVal e As MouseEventArgs)
         Dim dgv As DataGridView = TryCast(sender, DataGridView)
@@ -262,7 +266,7 @@ Public Class dgvDropDownSingleCells
             Exit Sub
         End If
         Dim oldValue As String = ""
-        oldValue = dgv(e.ColumnIndex, e.RowIndex).Value.ToString
+        oldValue = Convert.ToString(dgv(e.ColumnIndex, e.RowIndex).Value)
         dgv(e.ColumnIndex, e.RowIndex).Value = e.FormattedValue
         If Not Loading Then
             ' Columns reaching here are odd, so ColumnIndex - 1 names the even column beside them.
@@ -280,7 +284,7 @@ Public Class dgvDropDownSingleCells
                     Next
                     e.Cancel = doClear
                 End If
-                If dgv(e.ColumnIndex, e.RowIndex).Value.ToString <> oldValue Then dgv(e.ColumnIndex - 1, e.RowIndex).Value = dgv(e.ColumnIndex, e.RowIndex).Value
+                If Not e.Cancel AndAlso dgv(e.ColumnIndex, e.RowIndex).Value.ToString <> oldValue Then dgv(e.ColumnIndex - 1, e.RowIndex).Value = dgv(e.ColumnIndex, e.RowIndex).Value
             End If
         End If
     End Sub
