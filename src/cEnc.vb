@@ -86,11 +86,15 @@ Public Class cEnc
         Dim decryptor As ICryptoTransform = rijndael.CreateDecryptor()
 
         'バイト型配列を復号化する
-        Dim decBytes As Byte() = _
-            decryptor.TransformFinalBlock(strBytes, 0, strBytes.Length)
-
-        '閉じる
-        decryptor.Dispose()
+        Dim decBytes As Byte() = Nothing
+        Try
+            decBytes = _
+                decryptor.TransformFinalBlock(strBytes, 0, strBytes.Length)
+        Finally
+            '閉じる
+            decryptor.Dispose()
+            rijndael.Clear()
+        End Try
 
         '文字列に戻して返す
         Return Encoding.UTF8.GetString(decBytes)
