@@ -9,7 +9,7 @@ Public Class clsLog
     Implements IDisposable
 
     Private LogFile As String
-    Public LogText As String
+    Public LogText As String = ""
 
     Public Sub New(ByVal FileName As String, Optional ByVal Delete As Boolean = False)
 
@@ -46,7 +46,7 @@ Public Class clsLog
         If strTexts.Length >= 1000 Then
             strText = strLog & vbCrLf
             For I = 0 To 998
-                strText = strText & strTexts(I)
+                strText = strText & strTexts(I) & vbCr
             Next
         Else
             strText = strLog & vbCrLf & LogText
