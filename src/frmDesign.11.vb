@@ -261,7 +261,7 @@ Partial Public Class frmDesign
 
             'CKeditor使用確認フラグ作成
             If Not File.Exists(gPath + "dyn\fullupload") Then
-                File.Create(gPath + "dyn\fullupload")
+                File.Create(gPath + "dyn\fullupload").Dispose()
             End If
 
             '保存完了メッセージ表示
