@@ -503,18 +503,20 @@ Partial Public Class frmDesign
             DsListHead.WriteXml(gPath & "dyn\ListHead.xml", XmlWriteMode.WriteSchema)
 
             ' AnyToFree runs before the item XML and the item fragments are produced, and
-            ' FreeToAny runs after them. FreeToAny is reached only if every step before it
-            ' succeeds.
+            ' FreeToAny runs after them. FreeToAny also runs when a step between them
+            ' fails.
             AnyToFree(DsListItem)
-            DsListItem.WriteXml(gPath & "dyn\ListItem.xml", XmlWriteMode.WriteSchema)
+            Try
+                DsListItem.WriteXml(gPath & "dyn\ListItem.xml", XmlWriteMode.WriteSchema)
 
-            ' This updates only the in-memory DataSet. Nothing here writes DsDesignSet to disk.
-            DsDesignSet.Tables(ListUnder).Rows(0)("item") = cmbUnderText.Text
+                ' This updates only the in-memory DataSet. Nothing here writes DsDesignSet to disk.
+                DsDesignSet.Tables(ListUnder).Rows(0)("item") = cmbUnderText.Text
 
-            CreateListHeadParts()
-            CreateListItemParts()
-
-            FreeToAny(DsListItem)
+                CreateListHeadParts()
+                CreateListItemParts()
+            Finally
+                FreeToAny(DsListItem)
+            End Try
         Catch ex As Exception
             cLog.WriteLog("【エラー】【fSave11】" & ex.Message)
             Throw ex
