@@ -16,6 +16,8 @@ Partial Public Class frmMain
         '前準備
         Me.Cursor = Cursors.WaitCursor
 
+        Dim _startupDone As Boolean = False
+
         ' Every startup step runs inside this Try. A failure anywhere is logged and reported, and
         ' the later steps are skipped. The cursor reset and the update check below still run.
         Try
@@ -35,6 +37,7 @@ Partial Public Class frmMain
                     '動作環境が壊れている
                     MsgBox("動作環境が正常に構築されていません。", MsgBoxStyle.Critical, "構成エラー")
                     Me.Close()
+                    Exit Try
 
                 Else
 
@@ -44,6 +47,7 @@ Partial Public Class frmMain
                         '動作環境が壊れている
                         MsgBox("動作環境が正常に構築されていません。", MsgBoxStyle.Critical, "構成エラー")
                         Me.Close()
+                        Exit Try
 
                     End If
 
@@ -62,6 +66,7 @@ Partial Public Class frmMain
                         '動作環境が壊れている
                         MsgBox("動作環境が正常に構築されていません。", MsgBoxStyle.Critical, "構成エラー")
                         Me.Close()
+                        Exit Try
 
                     End If
 
@@ -88,6 +93,7 @@ Partial Public Class frmMain
                                 '動作環境が壊れている
                                 MsgBox("動作環境が正常に構築されていません。", MsgBoxStyle.Critical, "構成エラー")
                                 Me.Close()
+                                Exit Try
 
                             End If
 
@@ -658,6 +664,8 @@ Partial Public Class frmMain
             'フラグの初期化
             cEnc.FileWrite(gPath & "dyn\date\backcount", 1, False)
 
+            _startupDone = True
+
         Catch ex As Exception
 
             cLog.WriteLog("【エラー】【frmMain_Load】" & ex.Message)
@@ -668,9 +676,9 @@ Partial Public Class frmMain
         ' This runs outside the Try, so the cursor is restored even after a startup error.
         Me.Cursor = Cursors.Default
 
-        ' This check also runs outside the Try, so it fires even if startup failed. The marker is
+        ' This check also runs outside the Try, but acts only when startup completed. The marker is
         ' deleted before the restart so the update branch runs only once.
-        If File.Exists(gPath & "dyn\orig\update") Then
+        If _startupDone AndAlso File.Exists(gPath & "dyn\orig\update") Then
             MsgBox("システムが更新されました。" & ControlChars.CrLf & "アプリケーションを再起動します。", MsgBoxStyle.Information, "システム更新")
             File.Delete(gPath & "dyn\orig\update")
             Application.Restart()
