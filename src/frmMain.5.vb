@@ -679,8 +679,8 @@ Partial Public Class frmMain
                 strLine += vbTab & """" & row.Item("表示順").ToString & """"
                 strLine += vbTab & """" & row.Item("公開").ToString & """"
                 strLine += vbTab & """" & row.Item("画像公開").ToString & """"
-                strLine += vbTab & """" & row.Item("コメント").ToString & """"
-                strLine += vbTab & """" & row.Item("簡易コメント").ToString & """"
+                strLine += vbTab & """" & DoubleQuotePlus(row.Item("コメント").ToString) & """"
+                strLine += vbTab & """" & DoubleQuotePlus(row.Item("簡易コメント").ToString) & """"
 
                 strLines += strLine & vbCrLf
             Next
@@ -715,8 +715,8 @@ Partial Public Class frmMain
             strLine += vbTab & """" & row.Item("経度").ToString & """"
             strLine += vbTab & """" & row.Item("GoogleMap公開").ToString & """"
             strLine += vbTab & """" & row.Item("会員公開").ToString & """"
-            strLine += vbTab & """" & row.Item("名称").ToString & """"
-            strLine += vbTab & """" & row.Item("コメント").ToString & """"
+            strLine += vbTab & """" & DoubleQuotePlus(row.Item("名称").ToString) & """"
+            strLine += vbTab & """" & DoubleQuotePlus(row.Item("コメント").ToString) & """"
             strLine += vbTab & """" & row.Item("分類ID").ToString & """"
 
             strLine += vbCrLf
