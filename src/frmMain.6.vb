@@ -112,7 +112,7 @@ Partial Public Class frmMain
 
                                         Case 10 'チェックボックス（1項目）
                                             If CInt(drTmp.Item("TextData1").ToString) <> -1 Then
-                                                strLine &= " AND " & drTmp.Item("WebName").ToString & " > DATE_FORMAT(CAST(DATE_ADD(NOW(),INTERVAL -" & CInt(drTmp.Item("TextData1").ToString) + 1 & " YEAR) AS CHAR), '%Y/%M')"
+                                                strLine &= " AND " & drTmp.Item("WebName").ToString & " > DATE_FORMAT(CAST(DATE_ADD(NOW(),INTERVAL -" & CInt(drTmp.Item("TextData1").ToString) + 1 & " YEAR) AS CHAR), '%Y/%m')"
                                             End If
                                         Case 11 'チェックボックス（1項目）
                                             If CInt(drTmp.Item("TextData1").ToString) <> -1 Then
@@ -251,6 +251,8 @@ Partial Public Class frmMain
         Catch ex As Exception
             cLog.WriteLog("【エラー】【CreateSearchLine】" & ex.Message)
             Throw ex
+        Finally
+            If Cn IsNot Nothing Then clsDB.CloseDB(Cn)
         End Try
     End Function
 
