@@ -279,7 +279,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub frmMain_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' フルアップロードか確認
-        If File.Exists(gPath & gHomeDir & "\fullupload") Then
+        If File.Exists(Path.Combine(gPath, gHomeDir & "\fullupload")) Then
             rdbData.Enabled = False
             ' While the marker file exists, data-only upload is locked out and a full upload is
             ' forced; checking this radio button clears the others in the group.
