@@ -347,7 +347,7 @@ Public Class frmServer
                 System.IO.File.Delete(gPath & gHomeDir & "\" & gOrigDir & "\srv_check")
             End If
             If Not System.IO.File.Exists(gPath & gHomeDir & "\fullupload") Then
-                System.IO.File.Create(gPath & gHomeDir & "\fullupload")
+                System.IO.File.Create(gPath & gHomeDir & "\fullupload").Dispose()
             End If
 
             '動的転送のために、srv.xmlからdyn_srv.iniファイルを作成する
