@@ -27,6 +27,7 @@ Partial Public Class frmSettings
 
     Dim dt As DataTable = Nothing
     dt = CType(grdSearchSet.DataSource, DataTable)
+    If dt Is Nothing Then Exit Sub
 
     ' Disposes the icon images held in the search-settings table before the form goes away. A row
     ' whose Icon is empty or DBNull gives "" and is skipped.
@@ -467,6 +468,10 @@ Partial Public Class frmSettings
 
     Catch ex As Exception
       cLog.WriteLog("【エラー】【AllSave】" & ex.Message)
+      grdCategory.ResumeLayout()
+      grdTrait.ResumeLayout()
+      grdTokusyoku.ResumeLayout()
+      Loading = False
       MsgBox("データ保存エラーが発生しました。", MsgBoxStyle.Critical, "エラー")
     Finally
       'カーソル戻し
@@ -812,6 +817,7 @@ Partial Public Class frmSettings
                                       "駅番号 = " & dr("駅番号").ToString, Nothing, False)
 
             End If
+            If Not ret Then Throw New Exception("駅名マスタ更新エラー 駅番号 = " & dr("駅番号").ToString)
           End If
         Next
 
