@@ -141,12 +141,12 @@ Partial Public Class frmSettings
                                     strJPKakaku &= vbCrLf
                                     strTPKakaku &= vbCrLf
                                 End If
-                                ' Parking rent options carry the same pricef/pricet selection
-                                ' markers as rent options.
-                                strPKakaku &= "          <option value=""" & dr1.Item(0).ToString & """[[ %pricef" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
-                                strPCKakaku &= "          <option value=""" & dr1.Item(0).ToString & """[[ %pricet" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
-                                strJPKakaku &= "                <option value=""" & dr1.Item(0).ToString & """[[ %pricef" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
-                                strTPKakaku &= "                <option value=""" & dr1.Item(0).ToString & """[[ %pricet" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
+                                ' Parking rent options carry their own price_pf/price_pt
+                                ' selection markers.
+                                strPKakaku &= "          <option value=""" & dr1.Item(0).ToString & """[[ %price_pf" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
+                                strPCKakaku &= "          <option value=""" & dr1.Item(0).ToString & """[[ %price_pt" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
+                                strJPKakaku &= "                <option value=""" & dr1.Item(0).ToString & """[[ %price_pf" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
+                                strTPKakaku &= "                <option value=""" & dr1.Item(0).ToString & """[[ %price_pt" & dr1.Item(0).ToString & "_sel% ]]>" & dr1.Item(0).ToString & "万円</option>"
                             End If
                         Next
                     Case "area"     '面積
