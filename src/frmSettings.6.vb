@@ -171,7 +171,7 @@ Partial Public Class frmSettings
                             ' Values are positional and must match the column order of the
                             ' Trait.*, 特色マスタ.* join, so this list has to change whenever that
                             ' query does.
-                            dt.Rows.Add(Me.grdCategory.CurrentRow.Cells("clmCategory_no").Value, syubetu, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, Me.grdTokusyoku.Item("clmTokusyokuName", e.RowIndex).Value, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, 0, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, syubetu, Me.grdTokusyoku.Item("clmTokusyoku_no", e.RowIndex).Value, Me.grdTokusyoku.Item("clmTokusyokuName", e.RowIndex).Value, False, Me.grdTokusyoku.Item("clmSort_no", e.RowIndex).Value)
+                            dt.Rows.Add(Me.grdCategory.CurrentRow.Cells("clmCategory_no").Value, syubetu, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, traitName, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, 0, Me.grdTokusyoku.Item("clmTokusyoku_id", e.RowIndex).Value, syubetu, Me.grdTokusyoku.Item("clmTokusyoku_no", e.RowIndex).Value, Me.grdTokusyoku.Item("clmTokusyokuName", e.RowIndex).Value, False, Me.grdTokusyoku.Item("clmSort_no", e.RowIndex).Value)
                         End If
                     Else
                         ' Unticking removes only the first live row with this Origin_no across all
