@@ -395,9 +395,11 @@ Partial Public Class frmSettings
                 Throw ex
             Finally
                 ' オブジェクトの破棄
-                dt.Clear()
-                dt.Dispose()
-                dt = Nothing
+                If dt IsNot Nothing Then
+                    dt.Clear()
+                    dt.Dispose()
+                    dt = Nothing
+                End If
 
                 'DB切断
                 clsDB.CloseDB(Conn)
