@@ -78,6 +78,13 @@ Public Class frmURL
                 txtPad.Text = "URLが生成できません。"
             End If
         Catch ex As Exception
+            lblInputCheck.Visible = True
+            txtPC_K.Text = "URLが生成できません。"
+            txtPC_J.Text = "URLが生成できません。"
+            txtPC_P.Text = "URLが生成できません。"
+            txtSMF.Text = "URLが生成できません。"
+            txtAdmin.Text = "URLが生成できません。"
+            txtPad.Text = "URLが生成できません。"
         Finally
             ' Releasing in Finally also covers a missing table or row, which throws and is caught
             ' above.
