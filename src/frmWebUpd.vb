@@ -47,7 +47,7 @@ Public Class frmWebUpd
 
             path = ""
             ' A timestamp is sent as rkey, so each request address differs.
-            path = Now.ToString("yyyyMMddhhmmss")
+            path = Now.ToString("yyyyMMddHHmmss")
 
             ' This follows the same SSL host rule as the page address window.
             If ds.Tables("ssl").Rows(0).Item("type").ToString = "2" Then
