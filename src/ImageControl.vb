@@ -42,6 +42,8 @@ Public Class ImageControl
             hStream.Close()
             hStream.Dispose()
             hStream = Nothing
+            picImage.Image.Dispose()
+            picImage.Image = Nothing
         End If
     End Sub
 
@@ -95,6 +97,7 @@ Public Class ImageControl
                         hStream.Close()
                         hStream.Dispose()
                         hStream = Nothing
+                        picImage.Image.Dispose()
                     End If
 
                     hStream = New FileStream(gPath & "dyn\work\p\images\" & _AnimeGif, FileMode.Open)
@@ -185,6 +188,7 @@ Public Class ImageControl
                 hStream.Dispose()
                 hStream = Nothing
                 picImage.Image.Dispose()
+                picImage.Image = Nothing
             End If
         End If
     End Sub
