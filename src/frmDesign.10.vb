@@ -164,15 +164,18 @@ Partial Public Class frmDesign
             grdDetailItemSMF.CommitEdit(DataGridViewDataErrorContexts.Commit)
             ' The XML is written after AnyToFreeOdd, and FreeToAny runs only after the parts are
             ' built. The saved file and the generated parts therefore see the data in the same
-            ' state. If any step throws, FreeToAny is not reached.
+            ' state. FreeToAny also runs when a step fails.
             AnyToFreeOdd(DsDetailItemSMF)
-            DsDetailItemSMF.WriteXml(gPath & "dyn\DetailItemSMF.xml", XmlWriteMode.WriteSchema)
-            DsDetailTitleSMF.WriteXml(gPath & "dyn\DetailTitleSMF.xml", XmlWriteMode.WriteSchema)
-            ' CreateDetailSMFParts reads the comment from cmbDetailCommentSMF, not from this row,
-            ' so the parts do not depend on this assignment.
-            DsDesignSet.Tables(DetailCommentSMF).Rows(0).Item("item") = cmbDetailCommentSMF.Text
-            CreateDetailSMFParts()
-            FreeToAny(DsDetailItemSMF)
+            Try
+                DsDetailItemSMF.WriteXml(gPath & "dyn\DetailItemSMF.xml", XmlWriteMode.WriteSchema)
+                DsDetailTitleSMF.WriteXml(gPath & "dyn\DetailTitleSMF.xml", XmlWriteMode.WriteSchema)
+                ' CreateDetailSMFParts reads the comment from cmbDetailCommentSMF, not from this row,
+                ' so the parts do not depend on this assignment.
+                DsDesignSet.Tables(DetailCommentSMF).Rows(0).Item("item") = cmbDetailCommentSMF.Text
+                CreateDetailSMFParts()
+            Finally
+                FreeToAny(DsDetailItemSMF)
+            End Try
         Catch ex As Exception
             cLog.WriteLog("【エラー】【fSave14】" & ex.Message)
             Throw ex

@@ -593,20 +593,23 @@ Partial Public Class frmDesign
             DsDetailHead.WriteXml(gPath & "dyn\DetailHead.xml", XmlWriteMode.WriteSchema)
 
             ' The parts below are generated while the datasets are in their converted form.
-            ' FreeToAny runs only if every step succeeds, so a failure leaves DsDetailItem,
-            ' DsDetailBottom and DsTitleAnother converted.
+            ' FreeToAny also runs when a step fails, so DsDetailItem, DsDetailBottom and
+            ' DsTitleAnother are never left converted.
             AnyToFree(DsDetailItem)
-            DsDetailItem.WriteXml(gPath & "dyn\DetailItem.xml", XmlWriteMode.WriteSchema)
-            AnyToFreeOdd(DsDetailBottom)
-            DsDetailBottom.WriteXml(gPath & "dyn\DetailBottom.xml", XmlWriteMode.WriteSchema)
-            AnyToFreeOdd(DsTitleAnother)
-            DsTitleAnother.WriteXml(gPath & "dyn\TitleAnother.xml", XmlWriteMode.WriteSchema)
+            Try
+                DsDetailItem.WriteXml(gPath & "dyn\DetailItem.xml", XmlWriteMode.WriteSchema)
+                AnyToFreeOdd(DsDetailBottom)
+                DsDetailBottom.WriteXml(gPath & "dyn\DetailBottom.xml", XmlWriteMode.WriteSchema)
+                AnyToFreeOdd(DsTitleAnother)
+                DsTitleAnother.WriteXml(gPath & "dyn\TitleAnother.xml", XmlWriteMode.WriteSchema)
 
-            Call CreateDetailTopParts()
-            Call CreateDetailBottomParts()
-            FreeToAny(DsDetailItem)
-            FreeToAny(DsDetailBottom)
-            FreeToAny(DsTitleAnother)
+                Call CreateDetailTopParts()
+                Call CreateDetailBottomParts()
+            Finally
+                FreeToAny(DsDetailItem)
+                FreeToAny(DsDetailBottom)
+                FreeToAny(DsTitleAnother)
+            End Try
         Catch ex As Exception
             cLog.WriteLog("【エラー】【fSave12】" & ex.Message)
             Throw ex

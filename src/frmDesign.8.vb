@@ -542,9 +542,12 @@ Partial Public Class frmDesign
             ' built from the same converted tables that are written to ListItemSMF.xml, and
             ' FreeToAny then restores the in-memory form for further editing.
             Me.AnyToFreeOdd(Me.DsListItemSMF)
-            Me.DsListItemSMF.WriteXml(gPath & "dyn\ListItemSMF.xml", System.Data.XmlWriteMode.WriteSchema)
-            Me.CreateListSMFParts()
-            Me.FreeToAny(Me.DsListItemSMF)
+            Try
+                Me.DsListItemSMF.WriteXml(gPath & "dyn\ListItemSMF.xml", System.Data.XmlWriteMode.WriteSchema)
+                Me.CreateListSMFParts()
+            Finally
+                Me.FreeToAny(Me.DsListItemSMF)
+            End Try
 
             '一覧タイトル保存
             Me.DsListTitleSMF.WriteXml(gPath & "dyn\ListTitleSMF.xml", System.Data.XmlWriteMode.WriteSchema)
