@@ -1139,9 +1139,11 @@ Partial Public Class frmMain
             Catch ex As Exception
                 Throw ex
             Finally
-                dt3.Clear()
-                dt3.Dispose()
-                dt3 = Nothing
+                If dt3 IsNot Nothing Then
+                    dt3.Clear()
+                    dt3.Dispose()
+                    dt3 = Nothing
+                End If
             End Try
 
 
