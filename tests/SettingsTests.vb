@@ -81,6 +81,7 @@ Public Class SettingsTests
         Assert.StartsWith("""sb"",""0/1""" & vbCrLf, csv)
         Assert.Contains("""pricef"",""30000/70000/100000/150000""", csv)
         Assert.Contains("<option value=""70000""[[ %pricef70000_sel% ]]>", File.ReadAllText(Dir & "dyn/work/p/parts/left_cond_base_set0.txt"))
+        Assert.Contains("<option value=""5000""[[ %price_pf5000_sel% ]]>", File.ReadAllText(Dir & "dyn/work/p/parts/left_cond_base_set2.txt"))
         Assert.Contains("[[ %walk-1_sel% ]]", File.ReadAllText(Dir & "dyn/work/s/parts/cond_set2.txt"))
         Assert.Equal(4, reopened)
     End Sub
@@ -219,9 +220,11 @@ Public Class SettingsTests
     <Fact>
     Public Sub TraitsAreAddedWithTheirDisplayNames()
         Started()
+        Sql("UPDATE 特色マスタ SET 特色名称 = 'ペット可（小型犬・猫のみ、二匹まで、敷金一か月追加）' WHERE ID = 3")
         InSettings(Sub(f)
                        ShowAllTabs(f)
                        f.grdTokusyoku.Rows(2).Cells("clmTokuCheck").Value = True
+                       Assert.Equal("ペット可（小型犬・猫のみ、二匹まで、敷金", Table(f.grdTrait).Select("Origin_no = 3")(0)("Trait_name"))
                        Table(f.grdTrait).Select("Origin_no = 3")(0)("Trait_name") = "ペット相談"
                        f.AllSave()
                    End Sub)

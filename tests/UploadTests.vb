@@ -18,6 +18,8 @@ Public Class UploadTests
         Started()
         Directory.CreateDirectory(Dir & "System")
         File.WriteAllText(Dir & "System/SysCfg.ini", "[Area]" & vbCrLf & "TrainNm=""路線""" & vbCrLf, Encoding.GetEncoding("shift_jis"))
+        Sql("UPDATE 画像マスタ SET コメント = '外観""南側' WHERE ID = 1")
+        Sql("INSERT INTO SearchConditions VALUES (3, 1, 10, '西暦築年月', '', '5', '', '', '築年数')")
         Using f As New frmMain
             Answering(Sub() Click(f, "frmMain_Shown"))
             ServerSaved(f, "dynhp-pass")
@@ -27,6 +29,8 @@ Public Class UploadTests
         File.Delete(Dir & "System/SysCfg.ini")
         Assert.Contains("""101""", File.ReadAllText(Dir & "dyn/data/bukken.csv"))
         Assert.Contains("""101""", Sent("secure/c/import/bukken.csv"))
+        Assert.Contains("""外観&quot;南側""", Sent("secure/c/import/images.csv"))
+        Assert.Contains("INTERVAL -6 YEAR) AS CHAR), '%Y/%m')", Sent("secure/c/import/search_set.csv"))
         Assert.Contains("$user = ""dbuser"";", Sent("secure/admin_page/lib/dream.ini.php"))
         Assert.Contains("[slidetoggle]" & vbCrLf & "slidetoggleopen=True", Sent("htdocs/c/s/settings/dyn.ini"))
         Assert.Contains("linetitle=""路線""" & vbCrLf & "stationtitle=""駅""", Sent("htdocs/c/p/settings/dyn.ini"))
