@@ -1154,8 +1154,8 @@ Partial Class frmDesign
         '
         Me.GroupBox73.Controls.Add(Me.Label61)
         Me.GroupBox73.Controls.Add(Me.nmcMkLimit)
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
+        Me.InitializeDetailAndSearchTabs()
+        Me.InitializeItemAndOtherTabs()
+        Me.InitializeSmartphoneAndFooterTabs()
     End Sub
 End Class

@@ -5,7 +5,7 @@ Partial Class frmDesign
     'フォーム デザイナーを使用して変更できます。
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeDetailAndSearchTabs()
         '
         'GroupBox73
         '

@@ -5,7 +5,7 @@ Partial Class frmDesign
     'Windows フォーム デザイナーを使用して変更できます。  
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeSmartphoneAndFooterTabs()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmDesign))
         Me.GroupBox51.Location = New System.Drawing.Point(7, 415)
         Me.GroupBox51.Name = "GroupBox51"
