@@ -60,31 +60,13 @@ Public Class frmURL
                     txtAdmin.Text = path & domain & "/secure/admin_page/login.php"
                     txtPad.Text = path & domain & "/secure/c/t/login.php"
                 Else
-                    lblInputCheck.Visible = True
-                    txtPC_K.Text = "URLが生成できません。"
-                    txtPC_J.Text = "URLが生成できません。"
-                    txtPC_P.Text = "URLが生成できません。"
-                    txtSMF.Text = "URLが生成できません。"
-                    txtAdmin.Text = "URLが生成できません。"
-                    txtPad.Text = "URLが生成できません。"
+                    ShowUrlNotMade()
                 End If
             Else
-                lblInputCheck.Visible = True
-                txtPC_K.Text = "URLが生成できません。"
-                txtPC_J.Text = "URLが生成できません。"
-                txtPC_P.Text = "URLが生成できません。"
-                txtSMF.Text = "URLが生成できません。"
-                txtAdmin.Text = "URLが生成できません。"
-                txtPad.Text = "URLが生成できません。"
+                ShowUrlNotMade()
             End If
         Catch ex As Exception
-            lblInputCheck.Visible = True
-            txtPC_K.Text = "URLが生成できません。"
-            txtPC_J.Text = "URLが生成できません。"
-            txtPC_P.Text = "URLが生成できません。"
-            txtSMF.Text = "URLが生成できません。"
-            txtAdmin.Text = "URLが生成できません。"
-            txtPad.Text = "URLが生成できません。"
+            ShowUrlNotMade()
         Finally
             ' Releasing in Finally also covers a missing table or row, which throws and is caught
             ' above.
@@ -92,6 +74,19 @@ Public Class frmURL
             ds.Dispose()
             ds = Nothing
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' URLが生成できないことを各欄と警告で示す
+    ''' </summary>
+    Private Sub ShowUrlNotMade()
+        lblInputCheck.Visible = True
+        txtPC_K.Text = "URLが生成できません。"
+        txtPC_J.Text = "URLが生成できません。"
+        txtPC_P.Text = "URLが生成できません。"
+        txtSMF.Text = "URLが生成できません。"
+        txtAdmin.Text = "URLが生成できません。"
+        txtPad.Text = "URLが生成できません。"
     End Sub
 
     Private Sub frmURL_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
