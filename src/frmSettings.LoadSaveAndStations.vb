@@ -41,11 +41,9 @@ Partial Public Class frmSettings
 
     Next
 
-    If Not dt Is Nothing Then
-      dt.Clear()
-      dt.Dispose()
-      dt = Nothing
-    End If
+    dt.Clear()
+    dt.Dispose()
+    dt = Nothing
 
   End Sub
 
