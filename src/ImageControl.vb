@@ -93,12 +93,7 @@ Public Class ImageControl
             If _AnimeGif <> "" Then
                 If System.IO.File.Exists(gPath & "dyn\work\p\images\" & _AnimeGif) Then
                     '一時ホーム内のImagesを直接表示する
-                    If hStream IsNot Nothing Then
-                        hStream.Close()
-                        hStream.Dispose()
-                        hStream = Nothing
-                        picImage.Image.Dispose()
-                    End If
+                    Clear()
 
                     hStream = New FileStream(gPath & "dyn\work\p\images\" & _AnimeGif, FileMode.Open)
                     picImage.Image = System.Drawing.Image.FromStream(hStream)
@@ -183,13 +178,7 @@ Public Class ImageControl
     ''' </summary>
     Public Sub StopAnime()
         If _AnimeGif <> "" Then
-            If hStream IsNot Nothing Then
-                hStream.Close()
-                hStream.Dispose()
-                hStream = Nothing
-                picImage.Image.Dispose()
-                picImage.Image = Nothing
-            End If
+            Clear()
         End If
     End Sub
     Public Sub StartAnime()

@@ -51,12 +51,7 @@ Public Class ImageControlS
             If _AnimeGif <> "" Then
                 If File.Exists(gPath & gImgPath & "\" & _AnimeGif) = True Then
                     ' The earlier stream is closed first so it does not stay open on the file.
-                    If hStream Is Nothing = False Then
-                        hStream.Close()
-                        hStream.Dispose()
-                        hStream = Nothing
-                        Me.picImage.Image.Dispose()
-                    End If
+                    Me.Clear()
                     ' The stream stays open in hStream because an image made by Image.FromStream
                     ' needs its stream for its whole lifetime.
                     hStream = New FileStream(gPath & gImgPath & "\" & _AnimeGif, FileMode.Open)
@@ -156,13 +151,7 @@ Public Class ImageControlS
         If _AnimeGif <> "" Then
             ' Stopping releases both the stream and the image; StartAnime reloads them from the
             ' file.
-            If hStream Is Nothing = False Then
-                hStream.Close()
-                hStream.Dispose()
-                hStream = Nothing
-                Me.picImage.Image.Dispose()
-                Me.picImage.Image = Nothing
-            End If
+            Me.Clear()
         End If
     End Sub
     ''' <summary>
