@@ -166,7 +166,17 @@ Public Class ImageControl
                 End If
 
                 hStream = New FileStream(gPath & "dyn\work\p\images\" & _AnimeGif, FileMode.Open)
-                picImage.Image = System.Drawing.Image.FromStream(hStream)
+                Try
+                    picImage.Image = System.Drawing.Image.FromStream(hStream)
+                Catch
+                    ' 画像として読めないファイルは、Streamを閉じてファイルを放し、破棄済みの画像も外してから選択前の画像に戻す
+                    hStream.Close()
+                    hStream = Nothing
+                    picImage.Image = Nothing
+                    MsgBox("選択された画像が描画できませんでした。" & vbCrLf & "選択前の画像に戻ります。", MsgBoxStyle.Exclamation, "描画エラー")
+                    System.IO.File.Copy(gPath & "dyn\release\p\images\" & _AnimeGif, gPath & "dyn\work\p\images\" & _AnimeGif, True)
+                    StartAnime()
+                End Try
 
             End If
         End If

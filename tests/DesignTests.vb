@@ -110,6 +110,14 @@ Public Class DesignTests
         Assert.Equal({"デザイン設定"}, InDesign(Sub(f) name = f.icOneFavorite1.ImageName))
         Assert.Equal(File.ReadAllBytes(icon), File.ReadAllBytes(Dir & "dyn/release/p/images/" & name))
         Assert.Equal(File.ReadAllBytes(icon), File.ReadAllBytes(Dir & "dyn/release/s/images/search-img.png"))
+        ' 画像として読めない GIF を選ぶと描画エラーを出し、選択前の GIF に戻す
+        File.WriteAllText(Dir & "bad.gif", "not an image")
+        Dim refused As Exception = Assert.Throws(Of Exception)(Sub() InDesign(Sub(f)
+                                                                                  f.icImgAnime.OpenFileDialog.FileName = Dir & "bad.gif"
+                                                                                  Click(f.icImgAnime, "picImage_Click")
+                                                                              End Sub, "Open"))
+        Assert.Contains("描画エラー:選択された画像が描画できませんでした。", refused.Message)
+        Assert.Equal(File.ReadAllBytes(Dir & "dyn/release/p/images/loading_delay.gif"), File.ReadAllBytes(Dir & "dyn/work/p/images/loading_delay.gif"))
     End Sub
 
     ' PC の一覧の列: 見出しと項目を種別ごとに ListHead/ListItem.xml と eki_info_head・eki_info の部品に書く。
