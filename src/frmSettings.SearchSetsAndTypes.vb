@@ -357,11 +357,11 @@ Partial Public Class frmSettings
                     End If
 
                 Next
-                ' RowState is cleared per table once its rows are written, so the same rows are
-                ' not written again on the next save.
-                dt.AcceptChanges()
             Next
             Tran.Commit() '正常終了
+            ' RowState is cleared only after the commit, so rows rolled back by a failed update
+            ' are written again on the next save, and the same rows are not written twice.
+            DsSet.AcceptChanges()
 
         Catch ex As Exception
             Tran.Rollback() '(トランザクション処理)

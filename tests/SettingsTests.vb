@@ -279,10 +279,16 @@ Public Class SettingsTests
                            Click(f, b)
                            names.Add(f.grdSearchSet.CurrentRow.Index & ":" & f.grdSearchSet.CurrentRow.Cells("clmSetName").Value.ToString)
                        Next
+                       ' 後の種別（駐車場）のセットの更新が行き先の無いまま失敗した保存は全体を戻し、次の保存が居住用の並びも書く
+                       DirectCast(Field(f, "DsSet"), DataSet).Tables("SearchSet2").Rows(0)("ShowHP") = False
+                       Sql("DELETE FROM SearchSet WHERE SetID = 3")
+                       f.AllSave()
+                       Sql("INSERT INTO SearchSet VALUES (3, 2, '駅近駐車場', '', 1, 1)")
                        f.AllSave()
                    End Sub)
         Assert.Equal({"1:10万円以下", "0:10万円以下", "1:10万円以下", "0:10万円以下", "1:10万円以下"}, names)
         Assert.Equal("ペット可,10万円以下", Sql("SELECT group_concat(SetName) FROM (SELECT SetName FROM SearchSet WHERE Syubetu = 0 ORDER BY SortNo)"))
+        Assert.Equal(0L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE SetID = 3"))
     End Sub
 
     ' メール送受信: アドレス、テンプレート、署名を settings.xml に書く。保存は fullupload を作り、作業中の画像を公開用へ写す。
