@@ -337,6 +337,8 @@ Partial Public Class frmSettings
         Try
             For Each dt As DataTable In DsSet.Tables
                 For Each dr As DataRow In dt.Rows
+                    ' Mono は表の現在行を編集中のまま残し（.NET は値を書くまで始めない）、全てチェック・全てクリアが書いた値が RowState に出ないため、行の編集を終えてから読む。
+                    dr.EndEdit()
 
                     If dr.RowState = DataRowState.Modified Then
                         ' Single quotes are doubled because the values are built into the SQL

@@ -253,6 +253,10 @@ Public Class SettingsTests
                                   f.grdSearchSet.CurrentCell = f.grdSearchSet(2, 0)
                                   Click(f, "tsmiDeleteIcon_Click")
                                   f.AllSave()
+                                  ' 表に出した駐車場のセット（表の現在行）を全てクリアして保存する
+                                  f.rdbParking.Checked = True
+                                  Click(f, "tsmiClear_Click")
+                                  f.AllSave()
                               End Sub,
                               CType(Sub(c As Form)
                                         Dim sc As frmSearchComment = DirectCast(c, frmSearchComment)
@@ -264,6 +268,7 @@ Public Class SettingsTests
         Assert.Equal("入力確認:検索条件名が空欄です。", seen(2))
         Assert.Equal("ペット歓迎,10万円以下", Sql("SELECT group_concat(SetName) FROM (SELECT SetName FROM SearchSet WHERE Syubetu = 0 ORDER BY SortNo)"))
         Assert.Equal(2L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE Syubetu = 0"))
+        Assert.Equal(0L, Sql("SELECT SUM(ShowHP) FROM SearchSet WHERE Syubetu = 2"))
         Assert.Equal({False, True, True}, icons)
         Assert.False(File.Exists(Dir & "dyn/release/p/images/SetIcon2.png"))
     End Sub
